@@ -1,0 +1,6 @@
+''' <summary>
+''' Controls and layout live in the designer partial class.
+''' </summary>
+Public Class frmVerify
+
+End Class
