@@ -8,6 +8,7 @@ Partial Public Class fclsFormMain
     ''' Holds one hex text entry per cmbMotor item, in the same order.
     ''' </summary>
     Public intMotorPoles() As String
+    Public intMotorParameter() As String
 
     'Menu item control
 

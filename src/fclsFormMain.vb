@@ -5,6 +5,8 @@ Partial Public Class fclsFormMain
 
 #Region " Windows Form Designer generated code "
 
+    Private components As System.ComponentModel.IContainer
+
     ''' <summary>
     ''' Windows Forms needs a single-threaded apartment on the UI thread for dialogs, clipboard and
     ''' drag and drop.
@@ -135,12 +137,15 @@ Partial Public Class fclsFormMain
 
     'Diagnostics tab variables
     Public graphstatus As String = "off"
+    Public previousgraphscale As Single
+    Public sngpreviousvalue As Single
+    Public xaxistime As Integer
 
 
     ''' <summary>
     ''' Long here is 64 bits.
     ''' </summary>
-    Public lngpreviousposition As Long = 0
+    Public lngpreviousvalue As Long = 0
 
     ' DDP remote mode
     Public blnVerify As Boolean = False
@@ -151,6 +156,15 @@ Partial Public Class fclsFormMain
     ''' New String(3) makes four elements, indices 0 to 3, and each stays Nothing until assigned.
     ''' </summary>
     Public g_Commutation() As String = New String(3) {}
+    Public g_Option As String = ""
+
+    'Communication status counters
+    Private intTOCounter As Integer
+    Private intCRCCounter As Integer
+
+    'Motor list
+    Public MotorParametersBook As MotorParametersBook
+    Private _currentAddressIndex As Integer
 
     ''' <summary>
     ''' This folder is under the current user's roaming application data, so each Windows user gets
