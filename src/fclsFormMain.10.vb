@@ -116,7 +116,7 @@ Partial Public Class fclsFormMain
 		
 		'multiply high byte * 256, then add the low byte
 		sngValue = (bytDataHighByte * 256 + bytData)
-		txtCalibrator.Text = strValue & "." & sngValue.ToString
+		txtCalibrator.Text = strValue & "." & sngValue.ToString("0000")
 		
 		'Sets maxdigits
 		sngValue = Val(txtCalibrator.Text)

@@ -607,6 +607,12 @@ Partial Public Class fclsFormMain
         End If
     End Sub
 
+    'Pulses apply to the encoder only
+    Private Sub optEncoder_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optEncoder.CheckedChanged, optResolver.CheckedChanged
+        Me.cboPulses.Enabled = Me.optEncoder.Checked
+        gblnSaved = False
+    End Sub
+
     'Transfer focus to distance
     Private Sub optSecond_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optSecond.CheckedChanged
         Me.txtUnits.Focus()

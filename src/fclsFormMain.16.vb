@@ -562,6 +562,21 @@ Partial Public Class fclsFormMain
 
     End Sub
 
+    'Check the chosen line, show it and save it
+    Private Sub mnuRS232_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRS232.Click, mnuRS485.Click
+        Dim strLineType As String = "RS485"
+
+        Try
+            mnuRS232.Checked = sender Is mnuRS232
+            mnuRS485.Checked = sender Is mnuRS485
+            If mnuRS232.Checked Then strLineType = "RS232"
+            StatusBarPanel2.Text = " " & strLineType & ", " & srlPort.PortName & ":19200,N,8,1 "
+            IniWrite()
+        Catch ex As System.Exception
+            MainError()
+        End Try
+    End Sub
+
     ''' <summary>
     ''' The port list is rebuilt each time the menu opens.
     ''' </summary>

@@ -36,6 +36,17 @@ Partial Public Class fclsFormMain
         lblCurrent.Text = sngResult.ToString("0.00")
         gblnSaved = False
     End Sub
+    Private Sub optRange15_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optRange15.CheckedChanged
+        If optRange15.Checked = False Then Exit Sub
+        If gpbModel.BackColor = Color.White Then
+            gpbModel.BackColor = Color.Silver
+            EnableTabPage1()
+        End If
+        Dim intCurrent As Integer = hsbCurrent.Value
+        Dim sngResult As Single = gsngScaleFactor15 * intCurrent / 100
+        lblCurrent.Text = sngResult.ToString("0.00")
+        gblnSaved = False
+    End Sub
     Private Sub hsbCurrent_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles hsbCurrent.ValueChanged
         Dim intOrdinate As Integer = hsbCurrent.Value
         Dim sngResult As Single
@@ -459,6 +470,10 @@ Partial Public Class fclsFormMain
         TabControl1.Enabled = False
         TuningRead()
         TabControl1.Enabled = True
+    End Sub
+    ' Both send buttons download the tuning and I/O values together.
+    Private Sub btnTuneSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTuneSend.Click, btnIOSend.Click
+        TuningSend(False)
     End Sub
     Private Sub btnInsert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInsert.Click
         Dim intIndex, intEndOfProgram As Integer

@@ -1,0 +1,97 @@
+Imports System.Threading
+
+' Runs the program's forms on one UI thread, as the program does, and answers the modal
+' dialogs they open: a message box's text is kept and the queued answer (or its first button)
+' is pressed; a file dialog takes the queued file name; a print dialog gets OK.
+Public Module Ui
+    Public Messages As New List(Of String)
+    Public Answers As New Queue(Of String)
+    Private ctlInvoker As Control
+    Private lstAnswered As New HashSet(Of Form)
+
+    Public Sub Run(ByVal actJob As Action)
+        If ctlInvoker Is Nothing Then Start()
+        Dim exError As Exception = Nothing
+        ctlInvoker.Invoke(New MethodInvoker(Sub()
+                                                Try
+                                                    actJob()
+                                                Catch ex As Exception
+                                                    exError = ex
+                                                End Try
+                                            End Sub))
+        If exError IsNot Nothing Then Throw New Exception("On the UI thread: " & exError.Message, exError)
+    End Sub
+
+    ' The program's main form, made as Sub Main makes it (its default instance).
+    Public ReadOnly Property Main As EldaNia.fclsFormMain
+        Get
+            Return EldaNia.My.MyProject.Forms.fclsFormMain
+        End Get
+    End Property
+
+    ' Settings folder of the program (g_AppFolder), here under XDG_CONFIG_HOME.
+    Public ReadOnly strAppFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Prirerel Design", "SLIM Series")
+
+    ' A new main form, started as the program starts it, with CUSTOMER.INI naming the test drive.
+    Public Sub NewMain(Optional ByVal blnChooseModel As Boolean = True, Optional ByVal blnWriteIni As Boolean = True)
+        Directory.CreateDirectory(strAppFolder)
+        If blnWriteIni Then File.WriteAllText(Path.Combine(strAppFolder, "CUSTOMER.INI"), File.ReadAllText("CUSTOMER.INI").Replace("/dev/ttyUSB0", DriveFixture.strPort))
+        Run(Sub()
+                EldaNia.My.MyProject.Forms.fclsFormMain = Nothing
+                EldaNia.My.MyProject.Forms.frmVerify = Nothing
+                EldaNia.My.MyProject.Forms.frmGraph = Nothing
+                Main.Show()
+                If blnChooseModel Then Main.optRange5.Checked = True
+            End Sub)
+        Messages.Clear()
+        Answers.Clear()
+    End Sub
+
+    ' Pumps the UI thread's messages until the condition holds or the time runs out.
+    Public Function WaitFor(ByVal fncDone As Func(Of Boolean), ByVal intSeconds As Integer) As Boolean
+        Dim dtmEnd As DateTime = DateTime.Now.AddSeconds(intSeconds)
+        Do Until fncDone()
+            If DateTime.Now > dtmEnd Then Return False
+            Application.DoEvents()
+            Thread.Sleep(5)
+        Loop
+        Return True
+    End Function
+
+    Private Sub Start()
+        Dim evtReady As New ManualResetEvent(False)
+        Dim thrUi As New Thread(Sub()
+                                    ctlInvoker = New Control()
+                                    ctlInvoker.CreateControl()
+                                    Dim tmrDialogs As New Windows.Forms.Timer With {.Interval = 150}
+                                    AddHandler tmrDialogs.Tick, AddressOf AnswerDialogs
+                                    tmrDialogs.Start()
+                                    evtReady.Set()
+                                    Application.Run()
+                                End Sub)
+        thrUi.SetApartmentState(ApartmentState.STA)
+        thrUi.IsBackground = True
+        thrUi.Start()
+        evtReady.WaitOne()
+    End Sub
+
+    Private Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
+        For Each frmOpen As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+            If Not frmOpen.Modal Or Not frmOpen.Visible Or lstAnswered.Contains(frmOpen) Then Continue For
+            lstAnswered.Add(frmOpen)
+            Dim lstButtons = frmOpen.Controls.OfType(Of Button)().ToList()
+            Dim strAnswer As String = If(Answers.Count > 0, Answers.Dequeue(), Nothing)
+            If frmOpen.GetType().Name = "MessageBoxForm" Then
+                Messages.Add(CStr(frmOpen.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frmOpen)))
+                lstButtons.First(Function(btn) strAnswer Is Nothing Or btn.Text = strAnswer).PerformClick()
+            ElseIf frmOpen.Text = "Print" Then
+                lstButtons.First(Function(btn) btn.Text = "OK").PerformClick()
+            ElseIf strAnswer Is Nothing Then
+                lstButtons.First(Function(btn) btn.Text = "Cancel").PerformClick()
+            Else
+                frmOpen.Controls.OfType(Of ComboBox)().First(Function(cbo) cbo.DropDownStyle = ComboBoxStyle.DropDown).Text = strAnswer
+                lstButtons.First(Function(btn) btn.Text = "Save" Or btn.Text = "Open").PerformClick()
+            End If
+        Next
+    End Sub
+End Module
