@@ -434,7 +434,7 @@ Partial Public Class fclsFormMain
             'appropriate buttons on the interface based on the selected program 
             'line.            
             lstCommand.SelectedIndex = gbytCommandIndex(50)
-            txtBatch.Text = strDisplayCommand.Substring(11, 5)
+            txtBatch.Text = strDisplayCommand.Substring(11, 10)
         End Select
     End Sub
 

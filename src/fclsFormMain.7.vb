@@ -211,7 +211,7 @@ Partial Public Class fclsFormMain
 						strSegBeginEnd = gstrSegment(intIndex).Substring(36, 1)
 						strOpCode = gstrSegment(intIndex).Substring(19, 3)
 						strOpField = gstrSegment(intIndex).Substring(8, 5)
-						strWaitTime = gstrSegment(intIndex).Substring(29, 5)
+						strWaitTime = gstrSegment(intIndex).Substring(29, 6)
 						gstrSegment(intIndex) = Chr(0) & strSegBeginEnd
 						
 						strTempHex = Hex$(CInt((Val(strOpCode) - 1) * 8 + 128))
@@ -343,13 +343,13 @@ Partial Public Class fclsFormMain
 						intSegValue = sngSegValue * 100
 						Call CalcVelAcDcFwd(intSegValue, strSegRate2)
 						gstrSegment(intIndex) = Chr(0) & strSegBeginEnd & strSegRate1 & strSegRate2
-						intSegValue = hsbSegAccel.Value
-						' This splits the scroll value most significant byte first, e.g. 1000
-						' gives 3 and 232.
+						intSegValue = Val(lstProgram.Items.Item(intIndex).ToString.Substring(11, 5)) * 100
+						' This splits the line's AC value in hundredths most significant byte
+						' first, e.g. 1000 gives 3 and 232.
 						intMSB = Int(intSegValue / 256)
 						intLSB = intSegValue Mod 256
 						gstrSegment(intIndex) = gstrSegment(intIndex) & Chr(intMSB) & Chr(intLSB)
-						intSegValue = hsbSegDecel.Value
+						intSegValue = Val(lstProgram.Items.Item(intIndex).ToString.Substring(20, 5)) * 100
 						intMSB = Int(intSegValue / 256)
 						intLSB = intSegValue Mod 256
 						gstrSegment(intIndex) = gstrSegment(intIndex) & Chr(intMSB) & Chr(intLSB)

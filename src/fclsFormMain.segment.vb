@@ -235,7 +235,7 @@ Partial Public Class fclsFormMain
                     frmVerify.lstVerify.Items.Clear()
                     lstSegmentDiag.Items.Clear()
                     ListLineNos()
-                    gstrCodeline = "No-Op:" & Space(22) & ":" & Chr(&H80S)
+                    gstrCodeline = "No-Op:" & Space(25) & ":" & Chr(&H80S)
                     gpbNoOp.Visible = True
                     lstProgram.SelectedIndex = 0
                     lstSegmentDiag.SelectedIndex = 0
@@ -548,6 +548,110 @@ Partial Public Class fclsFormMain
         intIndex = lstProgram.SelectedIndex
         lstProgram.Items(intIndex) = lstProgram.Items(intIndex).ToString.Substring(0, 4) & gstrCodeline
         gblnSaved = False
+    End Sub
+    Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
+        Dim intIndex As Integer
+        MakeSegment()
+        If Len(gstrCodeline) < 33 Then
+            MessageBox.Show("Incomplete line segment.", "Add segment", _
+                          MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
+        ' The first empty slot from the highlighted segment on takes the new line.
+        For intIndex = Math.Max(lstProgram.SelectedIndex, 0) To 998
+            If lstProgram.Items(intIndex).ToString.Substring(36) = Chr(&HEES) Then
+                lstProgram.Items(intIndex) = lstProgram.Items(intIndex).ToString.Substring(0, 4) & gstrCodeline
+                gblnSaved = False
+                Exit Sub
+            End If
+        Next
+        MessageBox.Show("Cannot insert, segment list is full.", "Add segment", _
+              MessageBoxButtons.OK, MessageBoxIcon.Information)
+    End Sub
+    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
+        Dim intIndex As Integer
+        If lstProgram.SelectedIndex = -1 Then
+            MessageBox.Show("Nothing selected to delete.", "Delete segment", _
+                           MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
+        ' The lines after it move up one, up to the next empty slot, and the freed slot is emptied.
+        intIndex = lstProgram.SelectedIndex
+        Do While intIndex < 998
+            If lstProgram.Items(intIndex + 1).ToString.Substring(36) = Chr(&HEES) Then Exit Do
+            lstProgram.Items(intIndex) = lstProgram.Items(intIndex).ToString.Substring(0, 4) & lstProgram.Items(intIndex + 1).ToString.Substring(4, 33)
+            intIndex += 1
+        Loop
+        lstProgram.Items(intIndex) = lstProgram.Items(intIndex).ToString.Substring(0, 4) & Space(31) & ":" & Chr(&HEES)
+        gblnSaved = False
+    End Sub
+    Private Sub btnDeleteAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteAll.Click
+        Dim intIndex As Integer
+        If MessageBox.Show("Current segment listing will be deleted. . . Continue?", "Delete all segments", _
+                        MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = DialogResult.No Then Exit Sub
+        For intIndex = 0 To 998
+            lstProgram.Items(intIndex) = lstProgram.Items(intIndex).ToString.Substring(0, 4) & Space(31) & ":" & Chr(&HEES)
+        Next
+        lstProgram.SelectedIndex = 0
+        lblSelSegment.Text = "001"
+        gblnSaved = False
+    End Sub
+    ' Shows the frame of the chosen command and starts its codeline.
+    Private Sub lstCommand_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstCommand.SelectedIndexChanged
+        Dim gpbFrame As GroupBox
+        Dim intCode As Integer = -1
+        ' The codes LoadCommands indexes; unused entries of gbytCommandIndex stay 0.
+        For Each intCommand As Integer In New Integer() {1, 2, 3, 4, 5, 12, 13, 14, 15, 16, 17, 18, 19, 20, 21, 22, 23, 24, 25, 26, 27, 28, 29, 30, _
+                                                         31, 33, 34, 35, 36, 37, 38, 39, 40, 41, 42, 43, 44, 45, 46, 47, 48, 49, 50, 128, 255}
+            If gbytCommandIndex(intCommand) = lstCommand.SelectedIndex Then intCode = intCommand
+        Next
+        If intCode = -1 Then Exit Sub
+        HideFrames()
+        MiscResets()
+        Select Case intCode
+            Case 1 To 3, 14, 31
+                gpbFrame = gpbIndexMove
+                gpbSequence.Visible = intCode <= 3
+                optMovePlus.Visible = intCode <= 3
+                optMoveMinus.Visible = intCode <= 3
+            Case 12
+                gpbFrame = gpbCallSub
+            Case 13, 18
+                gpbFrame = gpbDoLoop
+            Case 4, 5
+                gpbFrame = gpbOutputs
+            Case 15, 24, 25
+                gpbFrame = gpbTimeDelay
+            Case 16, 17, 23, 35, 40
+                gpbFrame = gpbInputs
+            Case 30, 33, 34
+                gpbFrame = gpbMaster
+            Case 41 To 44
+                gpbFrame = gpbSetCommand
+                btnSendSegGain.Visible = intCode >= 42
+            Case 45, 47, 49
+                gpbFrame = gpbSetCtrlMode
+                gpbStopMode.Visible = intCode <> 49
+                gpbSegAcDc.Visible = intCode = 49
+            Case 50
+                gpbFrame = gpbBatch
+            Case 128
+                gpbFrame = gpbNoOp
+            Case Else
+                gpbFrame = gpbCommandOnly
+        End Select
+        gpbFrame.Text = lstCommand.Text
+        gpbFrame.Visible = True
+        ' MakeSegment builds on the code's last two characters; command-only codes keep the
+        ' whole line as the listing spells it.
+        Select Case intCode
+            Case 255
+                gstrCodeline = "END OF PROGRAM:" & Space(16) & ":" & Chr(255)
+            Case 19 To 22, 26 To 29, 36 To 39, 46, 48, 128
+                gstrCodeline = f_SegmentUpload(Chr(0) & Chr(intCode))
+            Case Else
+                gstrCodeline = ":" & Chr(intCode)
+        End Select
     End Sub
     Private Sub btnGoTo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGoTo.Click
         Dim intIndex As Integer

@@ -25,10 +25,12 @@ Public Class DriveTests
     Public Sub IOSendThenReadBringsTheValuesBack()
         NewMain()
         Run(Sub()
+                Main.TabControl1.SelectedTab = Main.TabPage2
                 Main.hsbDebounce.Value = 7
                 Main.btnIOSend.PerformClick()
                 Main.hsbDebounce.Value = 1
                 Main.btnIORead.PerformClick()
+                Assert.Empty(Messages)
                 Assert.Equal(7, Main.hsbDebounce.Value)
                 Assert.Equal("<<Upload successful. . .", Main.lblStatusIO.Text)
             End Sub)

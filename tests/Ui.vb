@@ -40,6 +40,8 @@ Public Module Ui
                 EldaNia.My.MyProject.Forms.fclsFormMain = Nothing
                 EldaNia.My.MyProject.Forms.frmVerify = Nothing
                 EldaNia.My.MyProject.Forms.frmGraph = Nothing
+                ' Mono's ListView lays itself out on every added line (999 of them, some seconds).
+                EldaNia.My.MyProject.Forms.frmVerify.lstVerify.BeginUpdate()
                 Main.Show()
                 If blnChooseModel Then Main.optRange5.Checked = True
             End Sub)
