@@ -195,7 +195,7 @@ Public Class SegmentTests
                 ' After a read the No-Op frame's line is whole, so Replace takes it.
                 Main.lstProgram.SelectedIndex = 0
                 Main.btnReplace.PerformClick()
-                Assert.StartsWith("001:NO-OP:", Line(0))
+                Assert.StartsWith("001:No-Op:", Line(0))
                 Main.btnVerify.PerformClick()
                 Assert.Equal("Verify Unsuccessful", Main.lblStatusSegment.Text)
                 Assert.StartsWith("001:", EldaNia.My.MyProject.Forms.frmVerify.txtVerifyError.Text)

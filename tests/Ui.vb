@@ -42,6 +42,7 @@ Public Module Ui
                 EldaNia.My.MyProject.Forms.frmGraph = Nothing
                 ' Mono's ListView lays itself out on every added line (999 of them, some seconds).
                 EldaNia.My.MyProject.Forms.frmVerify.lstVerify.BeginUpdate()
+                EldaNia.My.MyProject.Forms.frmVerify.lstSegmentProgram.BeginUpdate()
                 Main.Show()
                 If blnChooseModel Then Main.optRange5.Checked = True
             End Sub)
@@ -82,18 +83,25 @@ Public Module Ui
             If Not frmOpen.Modal Or Not frmOpen.Visible Or lstAnswered.Contains(frmOpen) Then Continue For
             lstAnswered.Add(frmOpen)
             Dim lstButtons = frmOpen.Controls.OfType(Of Button)().ToList()
-            Dim strAnswer As String = If(Answers.Count > 0, Answers.Dequeue(), Nothing)
+            Dim btnPress As Button = lstButtons(0)
             If frmOpen.GetType().Name = "MessageBoxForm" Then
-                Messages.Add(CStr(frmOpen.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frmOpen)))
-                lstButtons.First(Function(btn) strAnswer Is Nothing Or btn.Text = strAnswer).PerformClick()
+                ' A file dialog's own question (such as "create it?") gets its first button.
+                If frmOpen.Owner Is Nothing OrElse frmOpen.Owner.GetType().Name <> "DialogForm" Then
+                    Messages.Add(CStr(frmOpen.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frmOpen)))
+                    ' A queued answer that the box does not offer waits for a later box.
+                    Dim btnAnswer As Button = lstButtons.FirstOrDefault(Function(btn) Answers.Count > 0 AndAlso btn.Text = Answers.Peek())
+                    If Not btnAnswer Is Nothing Then btnPress = btnAnswer : Answers.Dequeue()
+                End If
             ElseIf frmOpen.Text = "Print" Then
-                lstButtons.First(Function(btn) btn.Text = "OK").PerformClick()
-            ElseIf strAnswer Is Nothing Then
-                lstButtons.First(Function(btn) btn.Text = "Cancel").PerformClick()
+                btnPress = lstButtons.First(Function(btn) btn.Text = "OK")
+            ElseIf Answers.Count = 0 Then
+                btnPress = lstButtons.First(Function(btn) btn.Text = "Cancel")
             Else
-                frmOpen.Controls.OfType(Of ComboBox)().First(Function(cbo) cbo.DropDownStyle = ComboBoxStyle.DropDown).Text = strAnswer
-                lstButtons.First(Function(btn) btn.Text = "Save" Or btn.Text = "Open").PerformClick()
+                frmOpen.Controls.OfType(Of ComboBox)().First(Function(cbo) cbo.DropDownStyle = ComboBoxStyle.DropDown).Text = Answers.Dequeue()
+                btnPress = lstButtons.First(Function(btn) btn.Text = "Save" Or btn.Text = "Open")
             End If
+            ' Pressed after this tick, so that a dialog the press opens is answered by the next.
+            frmOpen.BeginInvoke(New MethodInvoker(AddressOf btnPress.PerformClick))
         Next
     End Sub
 End Module
