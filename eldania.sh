@@ -14,8 +14,8 @@ fi
 export LC_ALL=en_US.WINDOWS-1252 MONO_IOMAP=all
 
 # The printer's stand-in: CUPS with a cups-pdf queue as the default printer.
-lpstat -r >/dev/null 2>&1 || { cupsd; sleep 1; }
-if ! lpstat -d 2>/dev/null | grep -q 'system default'; then
+lpstat -r 2>/dev/null | grep -q 'is running' || { cupsd; sleep 1; }
+if ! lpstat -v PDF >/dev/null 2>&1; then
   lpadmin -p PDF -v cups-pdf:/ -E -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd
   lpoptions -d PDF >/dev/null
 fi

@@ -116,8 +116,9 @@ Public Class DiagnosticsTests
                 Main.mnuExit.PerformClick()
                 Assert.True(Main.Visible)
                 Answers.Enqueue("Yes")
-                Main.mnuExit.PerformClick()
-                Assert.True(Main.IsDisposed)
+                Dim frmClosing As EldaNia.fclsFormMain = Main
+                frmClosing.mnuExit.PerformClick()
+                Assert.True(frmClosing.IsDisposed)
             End Sub)
         Assert.True(File.Exists(strFile))
         Assert.Equal({"Control values have changed, save before exiting?", "Control values have changed, save before exiting?", "Are you sure?"}, Messages)
