@@ -283,7 +283,11 @@ Partial Public Class fclsFormMain
             frmVerify.Close()
             frmVerify.lstVerify.Items.Clear()
             frmVerify.lstSegmentProgram.Items.Clear()
-            ListLineNos()
+            ' Only the verify list was emptied, so only it is numbered again; ListLineNos would
+            ' append a second 999 lines to the program listing.
+            For intIndex = 1 To 999
+                frmVerify.lstVerify.Items.Add(intIndex.ToString("000:") & Space(31) & ":" & Chr(238))
+            Next
             frmVerify.txtVerifyError.Text = ""
             strData = SegmentRead()
             ' Array assignment shares one array between both names. strData keeps the values read

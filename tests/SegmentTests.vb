@@ -192,6 +192,7 @@ Public Class SegmentTests
                 Assert.Equal(strLines, Main.lstProgram.Items.Cast(Of String)().Take(5))
                 Main.btnVerify.PerformClick()
                 Assert.Equal("Verify Successful--  Memory matches Segment Program list", Main.lblStatusSegment.Text)
+                Assert.Equal(999, Main.lstProgram.Items.Count)
                 ' After a read the No-Op frame's line is whole, so Replace takes it.
                 Main.lstProgram.SelectedIndex = 0
                 Main.btnReplace.PerformClick()
