@@ -50,17 +50,6 @@ Public Module Ui
         Answers.Clear()
     End Sub
 
-    ' Pumps the UI thread's messages until the condition holds or the time runs out.
-    Public Function WaitFor(ByVal fncDone As Func(Of Boolean), ByVal intSeconds As Integer) As Boolean
-        Dim dtmEnd As DateTime = DateTime.Now.AddSeconds(intSeconds)
-        Do Until fncDone()
-            If DateTime.Now > dtmEnd Then Return False
-            Application.DoEvents()
-            Thread.Sleep(5)
-        Loop
-        Return True
-    End Function
-
     Private Sub Start()
         Dim evtReady As New ManualResetEvent(False)
         Dim thrUi As New Thread(Sub()
