@@ -1,5 +1,3 @@
-Imports System.Diagnostics
-
 ' Starts two drive stand-ins on pseudo-terminals (socat): /dev/ttyUSB7 answers plainly and
 ' /dev/ttyUSB8 echoes each request first, as an RS232 line does.
 Public Class DriveFixture

@@ -1,5 +1,3 @@
-Imports System.Threading
-
 ' Runs the program's forms on one UI thread, as the program does, and answers the modal
 ' dialogs they open: a message box's text is kept and the queued answer (or its first button)
 ' is pressed; a file dialog takes the queued file name; a print dialog gets OK.
