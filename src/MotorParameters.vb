@@ -65,8 +65,11 @@ Public Sub Save(ByVal filename As String)
     End If
 
     Dim fs As New System.IO.FileStream(backupFilename, IO.FileMode.Create)
-    Save(fs)
-    fs.Close()
+    Try
+        Save(fs)
+    Finally
+        fs.Close()
+    End Try
     fileInfo.CopyTo(filename, True)
     fileInfo.Delete()
 End Sub
@@ -88,8 +91,11 @@ Public Shared Function Load(ByVal filename As String, ByVal newType As Type) As 
     End If
 
     Dim fs As New System.IO.FileStream(filename, IO.FileMode.Open)
-    Load = Load(fs, newType)
-    fs.Close()
+    Try
+        Load = Load(fs, newType)
+    Finally
+        fs.Close()
+    End Try
 End Function
 
 Public Shared Function Load(ByVal stream As System.IO.Stream, ByVal newType As Type) As Object

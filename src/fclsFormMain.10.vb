@@ -120,7 +120,7 @@ Partial Public Class fclsFormMain
 		
 		'Sets maxdigits
 		sngValue = Val(txtCalibrator.Text)
-		txtCalibrator.Text = sngValue.ToString("000000.0000")
+		txtCalibrator.Text = Val(txtCalibrator.Text).ToString("000000.0000")
 		
 		'Sets the conversion gain
 		sngValue = Val(txtCalibrator.Text) * 4
@@ -395,9 +395,8 @@ Partial Public Class fclsFormMain
 		bytDataHighByte = Asc(strHexData.Substring(44, 1))
 		bytData = Asc(strHexData.Substring(45, 1))
 		' The speed is 60 divided by the 16-bit word, then times 1000, so a word of 600 gives 100.
-		' A word of zero gives infinity, and CInt then raises an OverflowException that this
-		' procedure does not catch.
-		Me.hsbVelSpeed.Value = CInt(60 / ((bytDataHighByte * 256) + bytData) * 1000)
+		' A word of zero has no speed and leaves the scroll bar as it is.
+		If bytDataHighByte * 256 + bytData <> 0 Then Me.hsbVelSpeed.Value = CInt(60 / ((bytDataHighByte * 256) + bytData) * 1000)
 		
         'ID Number and Slave addess
         Me.txtIDNumber.Text = Hex(Asc(strHexData.Substring(49, 1)))
@@ -597,6 +596,7 @@ Partial Public Class fclsFormMain
 
         Catch objError
             MainError()
+            FileClose(1)
 
         End Try
 

@@ -405,9 +405,9 @@ Partial Public Class fclsFormMain
 
         Case Is = Chr(50)                 '2 add the batch ID to codeline and move new number to gui
           lngValue1 = CLng(txtBatch.Text)
-          ' A value at or above 2^32 - 1 is rejected, and gstrCodeline is cleared so the caller
-          ' receives an empty line.
-          If lngValue1 >= 4294967295 Then
+          ' A value at or above 2^32 - 1, or below 0, is rejected, and gstrCodeline is cleared so
+          ' the caller receives an empty line.
+          If lngValue1 >= 4294967295 Or lngValue1 < 0 Then
             MessageBox.Show("Batch cannot exceed 4,294,967,295", "Invalad Batch", _
             MessageBoxButtons.OK)
             gstrCodeline = ""

@@ -60,8 +60,9 @@ Partial Public Class fclsFormMain
         Dim strInput As String
         strInput = CType(sender, TextBox).Text
 
-        ' A blank field is left blank; the message is shown and no formatting is done.
-        If strInput = "" Then
+        ' A blank field is left blank; the message is shown and no formatting is done. A blank
+        ' Units field is reset below.
+        If strInput = "" And CType(sender, TextBox).Name <> "txtUnits" Then
             MessageBox.Show("'Length/GoTo' etc. cannot be blank.", "Missing Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
@@ -77,13 +78,13 @@ Partial Public Class fclsFormMain
         Select Case CType(sender, TextBox).Name
             Case "txtCallSegment", "txtJmpToSeg", "txtDoSegment", "txtLoopTimes", "txtCntrSegment", _
                 "txtGoToSegment"
-                ' The text is converted by Visual Basic string-to-number rules, so text that is
-                ' not a number throws. 7 is shown as "007".
-                l_intTemp = CType(sender, TextBox).Text
+                ' Val reads the leading number, so text that is not a number gives 0. 7 is shown
+                ' as "007".
+                l_intTemp = Val(CType(sender, TextBox).Text)
                 CType(sender, TextBox).Text = l_intTemp.ToString("000")
 
             Case "txtMoveLength", "txtAbsLimit", "txtCalibrator", "txtPosCount"
-                l_dblTemp = CType(sender, TextBox).Text
+                l_dblTemp = Val(CType(sender, TextBox).Text)
 
                 Select Case gstrCodeline.Substring(gstrCodeline.Length - 1)
 
@@ -116,14 +117,14 @@ Partial Public Class fclsFormMain
 
                 ''Here, segment value must be a two-digit numeral
             Case "txtIDNumber"
-                l_iTemp = CType(sender, TextBox).Text
+                l_iTemp = Val(CType(sender, TextBox).Text)
                 ' 5 is shown as "05". The status panel is updated here as well as on scrolling.
                 CType(sender, TextBox).Text = l_iTemp.ToString("00")
                 ''in case it is typed and not scrolled
                 StatusBarPanel4.Text = txtIDNumber.Text
 
             Case "txtRatio"
-                l_sngTemp = CType(sender, TextBox).Text
+                l_sngTemp = Val(CType(sender, TextBox).Text)
                 ' Values above 9.999 are reset to "01.000", which already has the display format.
                 ' Otherwise 1.5 is shown as "01.500".
                 If l_sngTemp > 9.999 Then
@@ -135,7 +136,7 @@ Partial Public Class fclsFormMain
                 End If
 
             Case "txtTolerance"
-                l_sngTemp1 = CType(sender, TextBox).Text
+                l_sngTemp1 = Val(CType(sender, TextBox).Text)
                 CType(sender, TextBox).Text = l_sngTemp1.ToString("00.000")
 
             Case "txtUnits"

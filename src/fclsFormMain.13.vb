@@ -21,8 +21,8 @@ Partial Public Class fclsFormMain
         Dim sngThreshold As Single
         Dim dblValue As Double
 
-        ' SelectedIndex must name an existing item, because the line is read without a range
-        ' check.
+        ' With no line selected there is nothing to display.
+        If lstProgram.SelectedIndex = -1 Then Exit Sub
         strDisplayCommand = lstProgram.Items(lstProgram.SelectedIndex).ToString
 
         ' Each program line is a fixed-width string whose command code sits at position 36.

@@ -150,11 +150,13 @@ Private Sub mnuOpen_Click(ByVal sender As System.Object, ByVal e As System.Event
 			'Added for XML support
 			If (Path.GetExtension(strString) = ".xml") Then
 				ReadXML(strString)
-				'Put it on application folder
-				If System.IO.File.Exists(g_AppFolder + "\MotorParameters.xml") = True Then
-					System.IO.File.Delete(g_AppFolder + "\MotorParameters.xml")
+				'Put it on application folder, unless it is the file already there
+				If Path.GetFullPath(strString) <> Path.GetFullPath(g_AppFolder + "\MotorParameters.xml") Then
+					If System.IO.File.Exists(g_AppFolder + "\MotorParameters.xml") = True Then
+						System.IO.File.Delete(g_AppFolder + "\MotorParameters.xml")
+					End If
+					System.IO.File.Copy(strString, g_AppFolder + "\MotorParameters.xml")
 				End If
-				System.IO.File.Copy(strString, g_AppFolder + "\MotorParameters.xml")
 				ReadXML(g_AppFolder + "\MotorParameters.xml")
 			Else
 			
@@ -258,7 +260,7 @@ Private Sub mnuOpen_Click(ByVal sender As System.Object, ByVal e As System.Event
 								Case 15
 									.hsbJogMinus.Value = Val(strLines(15).Substring(15))
 								Case 16
-									.hsbJogAccPlus.Value = Val(strLines(16).Substring(15))
+									.hsbJogAccMinus.Value = Val(strLines(16).Substring(15))
 								Case 17
 									.txtCalibrator.Text = strLines(17).Substring(15)
 								Case 18

@@ -114,6 +114,8 @@ Partial Public Class fclsFormMain
                     'Transmit the command embedded in the above Message
                     Command_Tx_KW = CR & Chr(3) & Messages_KW(Index)
                     CRC16(Command_Tx_KW, Command_RxdCheck)
+                    gblnOkCRC = False
+                    gblnWaiting = True
                     Do
                         Select Case Index
                             Case 0, 1, 2, 5, 6, 7
@@ -168,7 +170,7 @@ Partial Public Class fclsFormMain
                 ByteMSB = CByte(Asc(Mid(RxdMessages(3), 6 + gbytEcho, 1)))
                 IntegerValue = CLng(ByteNSB1 * 256 ^ 3 + ByteNSB2 * 256 ^ 2 _
                 + ByteMSB * 256 + ByteLSB)
-                If ByteNSB1 = 255 Then
+                If ByteNSB1 >= 128 Then
                     IntegerValue = IntegerValue - (4294967296)
                 End If
 
@@ -187,7 +189,7 @@ Partial Public Class fclsFormMain
 
                 IntegerValue = CLng(ByteNSB1 * 256 ^ 3 + ByteNSB2 * 256 ^ 2 _
                 + ByteMSB * 256 + ByteLSB)
-                If ByteNSB1 = 255 Then
+                If ByteNSB1 >= 128 Then
                     IntegerValue = IntegerValue - (4294967296)
                     Me.lblMasPos.Text = IntegerValue.ToString("0000000000")
                 Else
@@ -630,7 +632,7 @@ Partial Public Class fclsFormMain
 #Region "RS-232 communication"
     'Data bits process once received
     Private Sub srlPort_DataReceived(ByVal sender As Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles srlPort.DataReceived
-        Dim ByteCount As Byte
+        Dim ByteCount As Integer
         Dim RxdMessage As String = ""
         Dim CRCRxd As String
         Dim Check As String = ""
@@ -640,8 +642,9 @@ Partial Public Class fclsFormMain
         'Populate a global string with the overall contents of the receive buffer
         gstrRxd = ""
         gstrRxd = CStr(Me.srlPort.ReadExisting)
-        If gstrRxd = "" Then Exit Sub
-        ByteCount = CByte(gstrRxd.Length - 2)
+        ' Too short to hold the echo and a CRC: left to the wait's timeout.
+        If gstrRxd.Length < 2 + gbytEcho Then Exit Sub
+        ByteCount = gstrRxd.Length - 2
         CRCRxd = gstrRxd.Substring(ByteCount, 2)
         RxdMessage = gstrRxd.Substring(0, ByteCount)
         RxdMessage = RxdMessage.Substring(ByteCount - (ByteCount - gbytEcho), ByteCount - gbytEcho)

@@ -285,8 +285,8 @@ Partial Public Class fclsFormMain
                 ' settings page.
                 intPage += 1
 
-            ' Pages 2 to 17 hold program lines, 60 per page.
-            Case 2 To 17      'Dump program to printable ASCII
+            ' Pages 2 to 18 hold program lines, 60 per page.
+            Case 2 To 18      'Dump program to printable ASCII
 
                 p_strPrintLine0 = "<- Program listing ->" & p_strNewLine
 

@@ -63,7 +63,7 @@ Partial Public Class fclsFormMain
         Dim blnOk As Boolean
         Dim strLastPort As String = ""
         Dim strPorts() As String = IO.Ports.SerialPort.GetPortNames()
-        Dim strGetCheckedPort As String = srlPort.PortName
+        Dim strGetCheckedPort As String = "mnu" + srlPort.PortName
         Dim MenuItem As New ToolStripMenuItem
         Try
             ' The name of the checked item is kept so the same port is checked again after the
@@ -89,7 +89,7 @@ Partial Public Class fclsFormMain
                     End If
                 Next
                 If blnOk Then
-                    mnuPort.DropDownItems.Insert(intCount, MenuItem)
+                    mnuPort.DropDownItems.Add(MenuItem)
                     If Not strGetCheckedPort = "" Then
                         If MenuItem.Name = strGetCheckedPort Then
                             MenuItem.Checked = True
@@ -179,6 +179,7 @@ Partial Public Class fclsFormMain
         Catch ex As Exception
 
             Call MainError()
+            FileClose(1)
 
         End Try
 
@@ -225,6 +226,9 @@ Partial Public Class fclsFormMain
             intSegment = 1
 
             While intSegment <= 2
+
+                gblnOkCRC = False
+                gblnWaiting = True
 
                 Select Case intSegment
                     Case 1
@@ -391,6 +395,7 @@ Partial Public Class fclsFormMain
                     srlPort.Write(strSendString & strCRC)
                     dblWaitTimer = DateAndTime.Timer + 1
                     Do
+                        Application.DoEvents()
                         If gblnWaiting = False Then
                             Exit Do
                         End If

@@ -64,7 +64,7 @@ Partial Public Class fclsFormMain
 					gstrSegment(intIndex) = Chr(0) & Chr(239)
 					strSegBeginEnd = lblProgVersion.Text
 					TempDouble = CDbl(lblProgVersion.Text)
-					intMSB = TempDouble
+					intMSB = Int(TempDouble)
 					TempDouble = TempDouble - intMSB
 					TempDouble = TempDouble * 100
 					intLSB = TempDouble

@@ -256,7 +256,7 @@ Partial Public Class fclsFormMain
         'calculate travel limit
         sngAnswer = Val(txtAbsLimit.Text)    'Convert value in textbox into long
         lngAnswer = CLng(sngAnswer * sngLinkCalibrator) 'cast value into a long and add
-        strTemp = Hex(sngAnswer)
+        strTemp = Hex(lngAnswer)
         'bit pattern
         strTemp = strTemp.PadLeft(8, "0")
         bytInput(0) = Val("&H" & strTemp.Substring(6, 2))
@@ -480,7 +480,7 @@ Partial Public Class fclsFormMain
         strThisRev = strThisRev & Chr(bytInput(1)) & Chr(bytInput(0))
         ' put in the part number/motor type )
         strTemp = txtPartNumber.Text.PadRight(16, Chr(255))
-        bytValue = System.Text.Encoding.ASCII.GetBytes(strTemp)
+        bytValue = System.Text.Encoding.Default.GetBytes(strTemp)
         For intLoop = 0 To 15
             strThisRev = strThisRev & Chr(bytValue(intLoop))
         Next

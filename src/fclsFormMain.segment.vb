@@ -169,6 +169,7 @@ Partial Public Class fclsFormMain
             ' characters taken from the reply hold those 8 units.
             strTxD = strSegmentIDNumber & Chr(&H3S) & strResult & Chr(&H0S) & Chr(&H8S)
             CRC16(strTxD, strCRC)
+            gblnOkCRC = False
             Do
                 ' The threshold is set again on every retry because gbytEcho decides how many
                 ' bytes make a full reply.
@@ -346,7 +347,7 @@ Partial Public Class fclsFormMain
             ' same whole byte both give ".2" and count as equal.
             If strRx <> sngFWver.ToString("0.0") Then
                 blnOkay = False
-                strSeg = "000 Program Version: " & strRx & " Segment Version: " & sngFWver.ToString("0.0")
+                strSeg = strSeg & "000 Program Version: " & strRx & " Segment Version: " & sngFWver.ToString("0.0")
                 frmVerify.lstVerify.Items(0).BackColor = Color.LightBlue
                 frmVerify.lstSegmentProgram.Items(0).BackColor = Color.LightBlue
             End If
@@ -431,6 +432,7 @@ Partial Public Class fclsFormMain
                 ' gives 1+1+2+1+1+1+16 = 23, so the echo is 25.
                 If mnuRS232.Checked = True Then gbytEcho = CByte(strTxD.Length + 2)
                 CRC16(strTxD, strCRC)
+                gblnOkCRC = False
                 Do
                     ' After the echo, the reply is expected to be 8 bytes long.
                     srlPort.ReceivedBytesThreshold = 8 + gbytEcho
@@ -661,6 +663,7 @@ Partial Public Class fclsFormMain
         Dim intIndex As Integer
         If txtGoToSegment.Text = "" Then Exit Sub
         intIndex = Val(txtGoToSegment.Text)
+        If intIndex < 0 Or intIndex > lstProgram.Items.Count Then Exit Sub
         ' Segments are shown numbered from 1. Val gives 0 for non-numeric text, which sets
         ' SelectedIndex to -1 and clears the selection.
         lstProgram.SelectedIndex = intIndex - 1

@@ -1,4 +1,5 @@
 Public Class frmGraph
+    Private blnDloadPending As Boolean                      'download clicked while the plot ran
 
     Public Sub GraphicDisplay(ByVal blnfirsttime As Boolean)
         Const snglegibilityfactor As Double = 1.5
@@ -149,6 +150,7 @@ Public Class frmGraph
                 ' written.
                 output = strIDNumber & Chr(3) & (cmdRTV(c))                             'drive type(idnumber)&ETXchar & command for ptx or current
                 fclsFormMain.CRC16(output, strCRC)                                      'CRC error check(optional)
+                fclsFormMain.gblnOkCRC = False
                 Do
                     Select Case c
                         Case Is = 1
@@ -172,12 +174,13 @@ Public Class frmGraph
                         Application.DoEvents()
 
                         If fclsFormMain.gblnWaiting = False Then Exit Do
-                    Loop While fclsFormMain.gblnWaiting
+                    Loop While fclsFormMain.gblnWaiting And DateAndTime.Timer < NextSec
 
                     fclsFormMain.WaitOKCRC()
 
-                    ' If the port has closed during the wait, the sub returns without drawing.
-                    If fclsFormMain.srlPort.IsOpen = False Then
+                    ' If the port or this form has closed during the wait, the sub returns without
+                    ' drawing.
+                    If fclsFormMain.srlPort.IsOpen = False Or IsDisposed Then
 
                         Exit Sub
                     End If
@@ -225,7 +228,7 @@ Public Class frmGraph
 
 
             '-----------------------Calculate rate(counts?)
-            If bytlsbyte = 255 Then lngposition = lngposition - 4294967296                 'rate
+            If bytlsbyte >= 128 Then lngposition = lngposition - 4294967296                 'rate
 
             sngencodercountspertick = Val(fclsFormMain.txtCalibrator.Text.ToString) * 4
 
@@ -300,7 +303,10 @@ Public Class frmGraph
             End If
         Loop
 
-
+        If blnDloadPending Then
+            blnDloadPending = False
+            btnDloadGraph_Click(btnDloadGraph, EventArgs.Empty)
+        End If
     End Sub
 
     Private Sub btnGraphControl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGraphControl.Click
@@ -325,8 +331,12 @@ Public Class frmGraph
     End Sub
 
     Private Sub btnDloadGraph_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDloadGraph.Click
-        ' A running plot is stopped before the gains are copied to the main form and sent.
-        If fclsFormMain.graphstatus = "on" Then fclsFormMain.graphstatus = "off"
+        ' A running plot is stopped first; its loop comes back here once it has ended.
+        If fclsFormMain.graphstatus = "on" Then
+            fclsFormMain.graphstatus = "off"
+            blnDloadPending = True
+            Exit Sub
+        End If
 
         fclsFormMain.nudPGain.Value = numProp.Value
         fclsFormMain.nudIGain.Value = numIntg.Value
@@ -358,5 +368,6 @@ Public Class frmGraph
 
     Private Sub frmGraph_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         fclsFormMain.Enabled = True
+        fclsFormMain.graphstatus = "off"
     End Sub
 End Class

@@ -77,7 +77,13 @@ Public Class DiagnosticsTests
                 frmPlot.btnDloadGraph.PerformClick()
                 Assert.Equal(25D, Main.nudPGain.Value)
                 Assert.True(Main.xaxistime > 0)
-                frmPlot.Close()
+                ' Closing the window ends a running plot.
+                Every(1500, Sub(tmrJob)
+                                tmrJob.Stop()
+                                frmPlot.Close()
+                            End Sub)
+                frmPlot.btnGraphControl.PerformClick()
+                Assert.Equal("off", Main.graphstatus)
                 Assert.True(Main.Enabled)
                 Main.nudPGain.Value = 3
                 Main.TabControl1.SelectedTab = Main.TabPage1
@@ -100,6 +106,18 @@ Public Class DiagnosticsTests
         Loop
         Assert.Empty(Messages)
         Assert.True(Directory.GetFiles(strFolder, "*.pdf").Length > intBefore)
+        ' A listing that uses all 999 lines takes pages 2 to 18, the last one printed too.
+        Dim ctlPreview As New Drawing.Printing.PreviewPrintController
+        Run(Sub()
+                For intIndex As Integer = 0 To 998
+                    Main.lstProgram.Items(intIndex) = (intIndex + 1).ToString("000:") & "No-Op:" & Space(25) & ":" & Chr(128)
+                Next
+                Main.docPrinter.PrintController = ctlPreview
+                Main.mnuPrint.PerformClick()
+            End Sub)
+        Assert.Equal(18, ctlPreview.GetPreviewPageInfo().Length)
+        Dim bmpLast As New Drawing.Bitmap(ctlPreview.GetPreviewPageInfo()(17).Image)
+        Assert.Contains(Enumerable.Range(0, 300 * 40), Function(intPixel) bmpLast.GetPixel(20 + intPixel Mod 300, 30 + intPixel \ 300).GetBrightness() < 0.5)
     End Sub
 
     <Fact>

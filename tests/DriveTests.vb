@@ -10,13 +10,23 @@ Public Class DriveTests
         Run(Sub()
                 Main.nudPGain.Value = 17
                 Main.txtCalibrator.Text = "000001.0250"
+                Main.txtPartNumber.Text = "M-100"
+                ' The travel limit leaves scaled by the calibrator: 100 * 1.025 * 4 = 410.
+                Dim strBlock As String = ""
+                Main.TuningDownload(strBlock)
+                Assert.Equal(Chr(0) & Chr(0) & Chr(1) & Chr(&H9A), strBlock.Substring(32, 4))
                 Main.btnTuneSend.PerformClick()
                 Main.nudPGain.Value = 3
                 Main.txtCalibrator.Text = "000002.0000"
                 Main.btnTuneRead.PerformClick()
                 Assert.Equal(17D, Main.nudPGain.Value)
                 Assert.Equal("000001.0250", Main.txtCalibrator.Text)
+                Assert.Equal("M-100" & New String(Chr(255), 11), Main.txtPartNumber.Text)
                 Assert.Equal("<<Upload successful. . .", Main.lblStatusTuning.Text)
+                ' A velocity word of zero leaves the speed as it is and the rest is read.
+                Main.txtIDNumber.Text = ""
+                Main.TuningUpload(strBlock.Substring(0, 44) & Chr(0) & Chr(0) & strBlock.Substring(46))
+                Assert.Equal(Hex(Asc(strBlock(49))), Main.txtIDNumber.Text)
             End Sub)
         Assert.Empty(Messages)
     End Sub
@@ -140,6 +150,14 @@ Public Class DriveTests
                 Main.rdoPartNumber.Checked = True
                 Assert.Equal(12D, Main.nudPoles.Value)
             End Sub)
+        Assert.True(File.Exists(Path.Combine(strAppFolder, "MotorParameters.xml")))
+        ' The copy in the settings folder opens too, and stays.
+        Answers.Enqueue(Path.Combine(strAppFolder, "MotorParameters.xml"))
+        Run(Sub()
+                Main.mnuOpen.PerformClick()
+                Assert.Equal("M-100", Main.cmbMotor.Items(0))
+            End Sub)
+        Assert.Empty(Messages)
         Assert.True(File.Exists(Path.Combine(strAppFolder, "MotorParameters.xml")))
     End Sub
 

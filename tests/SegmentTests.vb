@@ -127,6 +127,15 @@ Public Class SegmentTests
                 RaiseDoubleClick()
                 Assert.Equal("Batch", Main.lstCommand.Text)
                 Assert.Equal("1234567890", Main.txtBatch.Text)
+                ' Letters in the box and numbers past the listing select nothing new.
+                Main.txtGoToSegment.Text = "ab"
+                GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Main.txtGoToSegment, {EventArgs.Empty})
+                Assert.Equal("000", Main.txtGoToSegment.Text)
+                Main.txtGoToSegment.Text = "1000"
+                Main.btnGoTo.PerformClick()
+                Assert.Equal(3, Main.lstProgram.SelectedIndex)
+                Main.lstProgram.SelectedIndex = -1
+                RaiseDoubleClick()
                 Main.lstProgram.SelectedIndex = 2
                 Dim mthClick = GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 mthClick.Invoke(Main.lstProgram, {EventArgs.Empty})
@@ -179,6 +188,25 @@ Public Class SegmentTests
     End Sub
 
     <Fact>
+    Public Sub OpenTakesTheFieldsOfANewFormatFile()
+        Dim strFile As String = Path.Combine(Path.GetTempPath(), "fields.dat")
+        Dim strValues() As String = Nothing
+        OpenSegmentTab()
+        ' One quoted field a line, its value from column 15 on, up to the SEG line.
+        Run(Sub() strValues = {"99", "0", CStr(Main.hsbCurrent.Value), "17", CStr(Main.nudIGain.Value), CStr(Main.nudDgain.Value), CStr(Main.nudPoles.Value), "1",
+                               Main.cboPulses.Text, "revolutions", "0", "", CStr(Main.hsbJogPlus.Value), "20", CStr(Main.hsbJogMinus.Value), "30", "0"})
+        File.WriteAllLines(strFile, strValues.Select(Function(str, intLine) """" & If(intLine = 0, "ID", If(intLine = 16, "SEG", "FIELD")).PadRight(15) & str & """"))
+        Answers.Enqueue(strFile)
+        Run(Sub()
+                Main.mnuOpen.PerformClick()
+                Assert.Equal(17D, Main.nudPGain.Value)
+                Assert.Equal(20, Main.hsbJogAccPlus.Value)
+                Assert.Equal(30, Main.hsbJogAccMinus.Value)
+            End Sub)
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
     Public Sub SendReadAndVerifyAgainstTheDrive()
         Dim strLines() As String = Nothing
         OpenSegmentTab()
@@ -186,10 +214,13 @@ Public Class SegmentTests
         Run(Sub()
                 AddProgram()
                 strLines = Main.lstProgram.Items.Cast(Of String)().Take(5).ToArray()
+                Main.lblProgVersion.Text = "1.6"
                 Main.btnSegmentSend.PerformClick()
                 Assert.Equal(">>Download successful. . .", Main.lblStatusSegment.Text)
+                Main.lblProgVersion.Text = ""
                 Main.btnSegmentRead.PerformClick()
                 Assert.Equal(strLines, Main.lstProgram.Items.Cast(Of String)().Take(5))
+                Assert.Equal("1.6", Main.lblProgVersion.Text)
                 Main.btnVerify.PerformClick()
                 Assert.Equal("Verify Successful--  Memory matches Segment Program list", Main.lblStatusSegment.Text)
                 Assert.Equal(999, Main.lstProgram.Items.Count)

@@ -6,6 +6,7 @@ Public Module Ui
     Public Answers As New Queue(Of String)
     Private ctlInvoker As Control
     Private lstAnswered As New HashSet(Of Form)
+    Private lstPressedAgain As New HashSet(Of Form)
 
     Public Sub Run(ByVal actJob As Action)
         If ctlInvoker Is Nothing Then Start()
@@ -16,6 +17,9 @@ Public Module Ui
                                                 Catch ex As Exception
                                                     exError = ex
                                                 End Try
+                                                ' The job's dialogs are closed: a file dialog shown again is new.
+                                                lstAnswered.Clear()
+                                                lstPressedAgain.Clear()
                                             End Sub))
         If exError IsNot Nothing Then Throw New Exception("On the UI thread: " & exError.Message, exError)
     End Sub
@@ -67,9 +71,14 @@ Public Module Ui
 
     Private Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
         For Each frmOpen As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-            If Not frmOpen.Modal Or Not frmOpen.Visible Or lstAnswered.Contains(frmOpen) Then Continue For
-            lstAnswered.Add(frmOpen)
+            If Not frmOpen.Modal Or Not frmOpen.Visible Then Continue For
             Dim lstButtons = frmOpen.Controls.OfType(Of Button)().ToList()
+            If lstAnswered.Contains(frmOpen) Then
+                ' A file dialog that went to the typed name's folder takes a second press.
+                If frmOpen.GetType().Name = "DialogForm" AndAlso lstPressedAgain.Add(frmOpen) Then frmOpen.BeginInvoke(New MethodInvoker(AddressOf lstButtons.First(Function(btn) btn.Text = "Save" Or btn.Text = "Open").PerformClick))
+                Continue For
+            End If
+            lstAnswered.Add(frmOpen)
             Dim btnPress As Button = lstButtons(0)
             If frmOpen.GetType().Name = "MessageBoxForm" Then
                 ' A file dialog's own question (such as "create it?") gets its first button.
