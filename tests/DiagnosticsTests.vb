@@ -70,11 +70,16 @@ Public Class DiagnosticsTests
                 Assert.True(Main.xaxistime > 0)
                 Main.xaxistime = 0
                 frmPlot.numProp.Value = 25
+                ' Download while the plot runs: the plot stops, the gains go and the plot runs again.
                 Every(1500, Sub(tmrJob)
                                 tmrJob.Stop()
-                                frmPlot.btnGraphControl.PerformClick()
+                                frmPlot.btnDloadGraph.PerformClick()
+                                Every(3000, Sub(tmrStop)
+                                                tmrStop.Stop()
+                                                frmPlot.btnGraphControl.PerformClick()
+                                            End Sub)
                             End Sub)
-                frmPlot.btnDloadGraph.PerformClick()
+                frmPlot.btnGraphControl.PerformClick()
                 Assert.Equal(25D, Main.nudPGain.Value)
                 Assert.True(Main.xaxistime > 0)
                 ' Closing the window ends a running plot.
