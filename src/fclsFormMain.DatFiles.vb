@@ -5,7 +5,6 @@ Imports System.IO
 Partial Public Class fclsFormMain
 	Inherits System.Windows.Forms.Form
 	Dim gstrSegment() As String
-	Private d As Integer
 
 
 Private Sub mnuSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSave.Click

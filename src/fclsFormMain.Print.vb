@@ -7,8 +7,8 @@ Partial Public Class fclsFormMain
     ''' <summary>
     ''' Holds one hex text entry per cmbMotor item, in the same order.
     ''' </summary>
-    Public intMotorPoles() As String
-    Public intMotorParameter() As String
+    Public strMotorPoles() As String
+    Public strMotorCommutation() As String
 
     'Menu item control
 
@@ -325,14 +325,14 @@ Partial Public Class fclsFormMain
     '   SEGMENT ACCEL GAIN buttons
     Private Sub btnSendSegGain_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSendSegGain.Click
 
-        Dim intIndex As String
+        Dim strCaption As String
         Dim blnQuiet As Boolean
-        intIndex = gpbSetCommand.Text
+        strCaption = gpbSetCommand.Text
         blnQuiet = False
 
         ' The group box caption picks the gain. A caption matching none of these strings changes
         ' no gain, but TuningSend still runs.
-        Select Case intIndex
+        Select Case strCaption
             Case "Set P/gain"
                 ' CInt rounds halves to even. A value outside the control's Minimum and Maximum
                 ' throws.
@@ -480,10 +480,10 @@ Partial Public Class fclsFormMain
         Try
             If rdoPartNumber.Checked Then
                 cmbMotor.Enabled = True
-                ' intMotorPoles entries are read as hex text, indexed by cmbMotor, so "0C" gives
+                ' strMotorPoles entries are read as hex text, indexed by cmbMotor, so "0C" gives
                 ' 12 poles. No selection, an unset array, a value over 255 or one outside
                 ' nudPoles' range all throw, and the empty Catch leaves nudPoles unchanged.
-                nudPoles.Value = CByte(Val("&H" & intMotorPoles(cmbMotor.SelectedIndex)))
+                nudPoles.Value = CByte(Val("&H" & strMotorPoles(cmbMotor.SelectedIndex)))
 
             Else
                 cmbMotor.Enabled = False

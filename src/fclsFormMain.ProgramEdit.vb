@@ -446,9 +446,9 @@ Partial Public Class fclsFormMain
     'RETURNS:       nothing
 
         Dim sngThreshold As Single
-        Dim sngScrollStep As Integer
+        Dim intScrollStep As Integer
 
-        sngScrollStep = hsbCurrThreshold.Value
+        intScrollStep = hsbCurrThreshold.Value
 
         ' The first checked range option supplies the scale factor. If no option is checked, the
         ' factor stays 0.
@@ -467,7 +467,7 @@ Partial Public Class fclsFormMain
 
         ' The slider position is a percentage of the scale factor. For example, a factor of 8 at
         ' position 25 gives 8 * 25 / 100 = 2.00, which is shown as "02.00".
-        sngThreshold = (sngThreshold * sngScrollStep) / 100
+        sngThreshold = (sngThreshold * intScrollStep) / 100
         txtLoopTimes.Text = sngThreshold.ToString("00.00")
         ' Any move of this slider, including one set in code while a line is loading, marks the
         ' program as unsaved.
@@ -500,11 +500,11 @@ Partial Public Class fclsFormMain
         'ARGUMENTS:     none
         'RETURNS:       nothing
 
-        Dim sngScrollStep As Integer
+        Dim intScrollStep As Integer
         Dim sngDelay As Single
         Dim sngThreshold As Single
 
-        sngScrollStep = hsbTimeDelay.Value
+        intScrollStep = hsbTimeDelay.Value
 
         ' The branch depends on the group box caption matching "Set current" exactly. Any other
         ' caption treats the slider as a delay in milliseconds.
@@ -523,10 +523,10 @@ Partial Public Class fclsFormMain
             End Select
             ' This uses the same percentage-of-range conversion as hsbCurrThreshold_ValueChanged,
             ' with the result shown to two decimals.
-            sngThreshold = sngThreshold * sngScrollStep / 100
+            sngThreshold = sngThreshold * intScrollStep / 100
             lblTimeDelay.Text = sngThreshold.ToString("00.00")
         Else
-            sngDelay = sngScrollStep / 1000
+            sngDelay = intScrollStep / 1000
             lblTimeDelay.Text = sngDelay.ToString("00.000")
         End If
         gblnSaved = False

@@ -313,7 +313,7 @@ Partial Public Class fclsFormMain
         ElseIf rdoPartNumber.Checked Then
             ' BitConverter returns the low byte first on little-endian machines, so writing index
             ' 1 then 0 keeps the high-first order.
-            intPhaseTemp = Integer.Parse(intMotorParameter(cmbMotor.SelectedIndex), System.Globalization.NumberStyles.HexNumber)
+            intPhaseTemp = Integer.Parse(strMotorCommutation(cmbMotor.SelectedIndex), System.Globalization.NumberStyles.HexNumber)
             bytValue = System.BitConverter.GetBytes(intPhaseTemp)
             strThisRev = strThisRev & Chr(bytValue(1)) & Chr(bytValue(0))
         ElseIf optEncoder.Checked Then
@@ -387,7 +387,7 @@ Partial Public Class fclsFormMain
         strThisRev = strThisRev & Chr(bytInput(1)) & Chr(bytInput(0))
         'put in the number of poles if different motor part numbers exist
         If rdoPartNumber.Checked Then
-            bytInput(0) = Val("&H" & intMotorPoles(cmbMotor.SelectedIndex))
+            bytInput(0) = Val("&H" & strMotorPoles(cmbMotor.SelectedIndex))
             bytInput(1) = 0  'this is a kludge in since the tuning word is only one byte in this program
 
         Else

@@ -32,7 +32,7 @@ Partial Public Class fclsFormMain
     End Property
 
     ''' <summary>
-    ''' intMotorPoles and intMotorParameter are filled in the same order as the cmbMotor items, so
+    ''' strMotorPoles and strMotorCommutation are filled in the same order as the cmbMotor items, so
     ''' one index serves all three. Errors are swallowed. An empty list throws at SelectedIndex = 0
     ''' after the arrays are resized.
     ''' </summary>
@@ -43,14 +43,14 @@ Partial Public Class fclsFormMain
             MotorParametersBook = CType _
                 (SerializableData.Load(strFileName, GetType(MotorParametersBook)),  _
                 MotorParametersBook)
-            ReDim intMotorPoles(MotorParametersBook.Items.Count - 1)
-            ReDim intMotorParameter(MotorParametersBook.Items.Count - 1)
+            ReDim strMotorPoles(MotorParametersBook.Items.Count - 1)
+            ReDim strMotorCommutation(MotorParametersBook.Items.Count - 1)
             cmbMotor.Items.Clear()
             For intCount = 0 To MotorParametersBook.Items.Count - 1
                 MotorPara = MotorParametersBook.Items.Item(intCount)
                 cmbMotor.Items.Add(MotorPara.MotorNumber.ToString())
-                intMotorPoles(intCount) = MotorPara.Poles
-                intMotorParameter(intCount) = MotorPara.commutation
+                strMotorPoles(intCount) = MotorPara.Poles
+                strMotorCommutation(intCount) = MotorPara.commutation
             Next
             cmbMotor.SelectedIndex = 0
         Catch exc As Exception

@@ -498,19 +498,19 @@ Partial Public Class fclsFormMain
 	'This procedure lists line numbers into the selected listboxes
 	Sub ListLineNos()
 		
-		Dim bytCounter As Integer
+		Dim intCounter As Integer
 		Dim strLineNumber As String
 		
 		' The same 999 strings go to all three lists, so in each one the item index is the line
 		' number minus one. Items are appended, so a second call doubles the lists. Chr(238) is
 		' mapped through the system ANSI code page.
-		For bytCounter = 1 To 999
+		For intCounter = 1 To 999
 			' For example, 7 gives "007:", then 31 spaces, then ":" and Chr(238).
-			strLineNumber = bytCounter.ToString("000:") & Space(31) & ":" & Chr(238)
+			strLineNumber = intCounter.ToString("000:") & Space(31) & ":" & Chr(238)
 			Me.lstProgram.Items.Add(strLineNumber)
 			frmVerify.lstVerify.Items.Add(strLineNumber)
 			Me.lstSegmentDiag.Items.Add(strLineNumber)
-		Next bytCounter
+		Next intCounter
 		
 	End Sub
 	#End Region
@@ -519,7 +519,7 @@ Partial Public Class fclsFormMain
 	'This procedure populates the listbox on the progeramming screen with
 	'Commands as found in the file PROGCMDS.TXT
 	Sub LoadCommands()
-		Dim bytCounter As Integer
+		Dim intCounter As Integer
 		Dim strNext As String
         Dim objError As Exception
 
@@ -543,56 +543,56 @@ Partial Public Class fclsFormMain
             'now we'll load the indexes of the various commands into an arrary which will allow us to easily find them
             'by simply referring to the Sercoset command number
 
-            For bytCounter = 0 To (Me.lstCommand.Items.Count - 1)   'loop for the number of commands total
-                strNext = Me.lstCommand.Items(bytCounter).ToString  'grab the next command from the commands listbox
+            For intCounter = 0 To (Me.lstCommand.Items.Count - 1)   'loop for the number of commands total
+                strNext = Me.lstCommand.Items(intCounter).ToString  'grab the next command from the commands listbox
                 Select Case strNext 'an array of indexes by commnd name is built, by finding each command in the commands list
-                    Case "Absolute move" : gbytCommandIndex(3) = bytCounter
-                    Case "End of program" : gbytCommandIndex(255) = bytCounter
-                    Case "Home" : gbytCommandIndex(1) = bytCounter
-                    Case "Incremental move" : gbytCommandIndex(2) = bytCounter
-                    Case "Jump immediate" : gbytCommandIndex(12) = bytCounter
-                    Case "Jump on input" : gbytCommandIndex(17) = bytCounter
-                    Case "No-Op" : gbytCommandIndex(128) = bytCounter
-                    Case "On BCD/Go To" : gbytCommandIndex(13) = bytCounter
-                    Case "On Set Current/Go To" : gbytCommandIndex(18) = bytCounter
-                    Case "Output off" : gbytCommandIndex(5) = bytCounter
-                    Case "Output on" : gbytCommandIndex(4) = bytCounter
-                    Case "Reset actual position" : gbytCommandIndex(14) = bytCounter
-                    Case "Time delay" : gbytCommandIndex(15) = bytCounter
-                    Case "Wait for input" : gbytCommandIndex(16) = bytCounter
-                    Case "Stop/Fast" : gbytCommandIndex(19) = bytCounter
-                    Case "Stop w/Decel" : gbytCommandIndex(20) = bytCounter
-                    Case "Jog disable" : gbytCommandIndex(22) = bytCounter
-                    Case "Jog enable" : gbytCommandIndex(21) = bytCounter
-                    Case "On Input/Go To" : gbytCommandIndex(23) = bytCounter
-                    Case "Set current" : gbytCommandIndex(24) = bytCounter
-                    Case "Set ratio" : gbytCommandIndex(25) = bytCounter
-                    Case "Ratio enabled" : gbytCommandIndex(26) = bytCounter
-                    Case "Ratio disable" : gbytCommandIndex(27) = bytCounter
-                    Case "Master enabled" : gbytCommandIndex(28) = bytCounter
-                    Case "Master disable" : gbytCommandIndex(29) = bytCounter
-                    Case "Reset/preset MRC" : gbytCommandIndex(30) = bytCounter
-                    Case "Repeat pattern move" : gbytCommandIndex(31) = bytCounter
-                    Case "On Master/Go To" : gbytCommandIndex(33) = bytCounter
-                    Case "On Position/Go To" : gbytCommandIndex(34) = bytCounter
-                    Case "Teach/On" : gbytCommandIndex(35) = bytCounter
-                    Case "Fault set" : gbytCommandIndex(36) = bytCounter
-                    Case "Fault reset" : gbytCommandIndex(37) = bytCounter
-                    Case "Indexer enabled" : gbytCommandIndex(38) = bytCounter
-                    Case "Indexer disable" : gbytCommandIndex(39) = bytCounter
-                    Case "Jump on FLT/ILT" : gbytCommandIndex(40) = bytCounter
-                    Case "Set motor poles" : gbytCommandIndex(41) = bytCounter
-                    Case "Set P/gain" : gbytCommandIndex(42) = bytCounter
-                    Case "Set I/gain" : gbytCommandIndex(43) = bytCounter
-                    Case "Set D/gain" : gbytCommandIndex(44) = bytCounter
-                    Case "Torque enabled" : gbytCommandIndex(45) = bytCounter
-                    Case "Torque disable" : gbytCommandIndex(46) = bytCounter
-                    Case "Velocity enabled" : gbytCommandIndex(47) = bytCounter
-                    Case "Velocity disable" : gbytCommandIndex(48) = bytCounter
-                    Case "Set accel/decel" : gbytCommandIndex(49) = bytCounter
-                    Case "Batch" : gbytCommandIndex(50) = bytCounter
+                    Case "Absolute move" : gbytCommandIndex(3) = intCounter
+                    Case "End of program" : gbytCommandIndex(255) = intCounter
+                    Case "Home" : gbytCommandIndex(1) = intCounter
+                    Case "Incremental move" : gbytCommandIndex(2) = intCounter
+                    Case "Jump immediate" : gbytCommandIndex(12) = intCounter
+                    Case "Jump on input" : gbytCommandIndex(17) = intCounter
+                    Case "No-Op" : gbytCommandIndex(128) = intCounter
+                    Case "On BCD/Go To" : gbytCommandIndex(13) = intCounter
+                    Case "On Set Current/Go To" : gbytCommandIndex(18) = intCounter
+                    Case "Output off" : gbytCommandIndex(5) = intCounter
+                    Case "Output on" : gbytCommandIndex(4) = intCounter
+                    Case "Reset actual position" : gbytCommandIndex(14) = intCounter
+                    Case "Time delay" : gbytCommandIndex(15) = intCounter
+                    Case "Wait for input" : gbytCommandIndex(16) = intCounter
+                    Case "Stop/Fast" : gbytCommandIndex(19) = intCounter
+                    Case "Stop w/Decel" : gbytCommandIndex(20) = intCounter
+                    Case "Jog disable" : gbytCommandIndex(22) = intCounter
+                    Case "Jog enable" : gbytCommandIndex(21) = intCounter
+                    Case "On Input/Go To" : gbytCommandIndex(23) = intCounter
+                    Case "Set current" : gbytCommandIndex(24) = intCounter
+                    Case "Set ratio" : gbytCommandIndex(25) = intCounter
+                    Case "Ratio enabled" : gbytCommandIndex(26) = intCounter
+                    Case "Ratio disable" : gbytCommandIndex(27) = intCounter
+                    Case "Master enabled" : gbytCommandIndex(28) = intCounter
+                    Case "Master disable" : gbytCommandIndex(29) = intCounter
+                    Case "Reset/preset MRC" : gbytCommandIndex(30) = intCounter
+                    Case "Repeat pattern move" : gbytCommandIndex(31) = intCounter
+                    Case "On Master/Go To" : gbytCommandIndex(33) = intCounter
+                    Case "On Position/Go To" : gbytCommandIndex(34) = intCounter
+                    Case "Teach/On" : gbytCommandIndex(35) = intCounter
+                    Case "Fault set" : gbytCommandIndex(36) = intCounter
+                    Case "Fault reset" : gbytCommandIndex(37) = intCounter
+                    Case "Indexer enabled" : gbytCommandIndex(38) = intCounter
+                    Case "Indexer disable" : gbytCommandIndex(39) = intCounter
+                    Case "Jump on FLT/ILT" : gbytCommandIndex(40) = intCounter
+                    Case "Set motor poles" : gbytCommandIndex(41) = intCounter
+                    Case "Set P/gain" : gbytCommandIndex(42) = intCounter
+                    Case "Set I/gain" : gbytCommandIndex(43) = intCounter
+                    Case "Set D/gain" : gbytCommandIndex(44) = intCounter
+                    Case "Torque enabled" : gbytCommandIndex(45) = intCounter
+                    Case "Torque disable" : gbytCommandIndex(46) = intCounter
+                    Case "Velocity enabled" : gbytCommandIndex(47) = intCounter
+                    Case "Velocity disable" : gbytCommandIndex(48) = intCounter
+                    Case "Set accel/decel" : gbytCommandIndex(49) = intCounter
+                    Case "Batch" : gbytCommandIndex(50) = intCounter
                 End Select
-            Next bytCounter
+            Next intCounter
 
         Catch objError
             MainError()

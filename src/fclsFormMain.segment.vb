@@ -7,7 +7,6 @@ Partial Public Class fclsFormMain
     Public gstrRxd As String
     Public gblnWaiting As Boolean
     Public gblnOkCRC As Boolean
-    Private f As Integer
 
     Private Sub optRange5_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optRange5.CheckedChanged
         If optRange5.Checked = False Then Exit Sub

@@ -30,7 +30,7 @@ Public Class frmGraph
         Dim nextpointpos As Double
         Dim lngOverflow As Integer
 
-        Dim sngRateScaling As Integer                   'sngrateguage  'raterange
+        Dim intRateScaling As Integer                   'sngrateguage  'raterange
         Dim fltencodercounts As Single
         Dim output1 As Single
 
@@ -60,19 +60,19 @@ Public Class frmGraph
         If rdo1000rpm.Checked = True Then
             lblyaxis.Text = "1000"
             lblyaxis2.Text = "1000"
-            sngRateScaling = 100
+            intRateScaling = 100
         ElseIf rdo2000rpm.Checked = True Then
             lblyaxis.Text = "2000"
             lblyaxis2.Text = "2000"
-            sngRateScaling = 200
+            intRateScaling = 200
         ElseIf rdo4000rpm.Checked = True Then
             lblyaxis.Text = "4000"
             lblyaxis2.Text = "4000"
-            sngRateScaling = 400
+            intRateScaling = 400
         ElseIf rdo6000rpm.Checked = True Then
             lblyaxis.Text = "6000"
             lblyaxis2.Text = "6000"
-            sngRateScaling = 600
+            intRateScaling = 600
         End If
 
         Dim version As String = fclsFormMain.lblVersion.Text.Substring(1)
@@ -252,7 +252,7 @@ Public Class frmGraph
             sngACIsample = CSng(fltencodercounts)
             ' Full-scale rpm maps to 100 px. For example, 2000 rpm on the 2000 scale gives 2000 /
             ' 200 * 10 = 100.
-            output1 = CSng(sngRateSample / sngRateScaling)
+            output1 = CSng(sngRateSample / intRateScaling)
             output1 = output1 * 10
 
             ' The first pass only seeds the previous points. Nothing is drawn until the next
