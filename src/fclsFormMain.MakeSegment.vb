@@ -399,8 +399,8 @@ Partial Public Class fclsFormMain
           & gstrCodeline '32 bytes
 
         Case Is = Chr(49)    '1
-          strField1 = lblSegAcValue.Text.ToString()
-          strField2 = lblSegDcValue.Text.ToString()
+          strField1 = lblSegAcValue.Text
+          strField2 = lblSegDcValue.Text
           gstrCodeline = "SET:AC:" & strField1 & ":DC:" & strField2 & Space(10) & gstrCodeline '32 bytes
 
         Case Is = Chr(50)                 '2 add the batch ID to codeline and move new number to gui

@@ -38,11 +38,11 @@ Partial Public Class fclsFormMain
         Dim Messages_KW(8) As String
         Dim RxdMessages(8) As String
 
-        Dim strStatusDiagStopped As String
+        Dim strStatusDiagMonitoring As String
 
         ReDim strFault(2)
 
-        strStatusDiagStopped = "<<Monitoring. . ."
+        strStatusDiagMonitoring = "<<Monitoring. . ."
 
         Dim Version As String = "Version required." & vbCrLf &
         "Return to 'Tuning' tab and upload ID number."
@@ -96,7 +96,7 @@ Partial Public Class fclsFormMain
 
             gbytEcho = 0
             If mnuRS232.Checked = True Then gbytEcho = 8
-            Me.lblStatusDiag.Text = strStatusDiagStopped
+            Me.lblStatusDiag.Text = strStatusDiagMonitoring
             gblnOkCRC = False
             gblnWaiting = True
             gblnStopped = False
@@ -119,9 +119,9 @@ Partial Public Class fclsFormMain
                     Do
                         Select Case Index
                             Case 0, 1, 2, 5, 6, 7
-                                srlPort.ReceivedBytesThreshold = CShort(7 + gbytEcho)
+                                srlPort.ReceivedBytesThreshold = 7 + gbytEcho
                             Case 3, 4
-                                srlPort.ReceivedBytesThreshold = CShort(9 + gbytEcho)
+                                srlPort.ReceivedBytesThreshold = 9 + gbytEcho
                         End Select
 
                         srlPort.Write(Command_Tx_KW + Command_RxdCheck)
@@ -150,7 +150,7 @@ Partial Public Class fclsFormMain
                 WordValue = WordValue - 2
                 If WordValue < 0 Or WordValue > 998 Then WordValue = 0
                 If WordValue <= 998 Then Me.lstSegmentDiag.SelectedIndex = WordValue
-                Me.lblDiagSegment.Text = CStr(Me.lstSegmentDiag.Items(WordValue).ToString.Substring(0, 3))
+                Me.lblDiagSegment.Text = Me.lstSegmentDiag.Items(WordValue).ToString.Substring(0, 3)
 
                 ByteLSB = CByte(Asc(Mid(RxdMessages(1), 5 + gbytEcho, 1)))
                 ByteMSB = CByte(Asc(Mid(RxdMessages(1), 4 + gbytEcho, 1)))
@@ -174,7 +174,7 @@ Partial Public Class fclsFormMain
                     IntegerValue = IntegerValue - (4294967296)
                 End If
 
-                CalibValue = CSng(Val(Me.txtCalibrator.Text.ToString) * 4)
+                CalibValue = CSng(Val(Me.txtCalibrator.Text) * 4)
                 MotorPosition = IntegerValue / CalibValue
                 If MotorPosition >= 0 Then
                     Me.lblActPos.Text = MotorPosition.ToString("00.000 ")
@@ -197,7 +197,7 @@ Partial Public Class fclsFormMain
                 End If
 
                 ByteMSB = CByte(Asc(Mid(RxdMessages(5), 4 + gbytEcho, 1)))
-                If CInt(ByteMSB) <> FirstTimeF1 Then
+                If ByteMSB <> FirstTimeF1 Then
                     Dim strBin As String
                     strBin = BitSet(ByteMSB)
                     If strBin.Substring(0, 1) = "1" Then
@@ -256,11 +256,11 @@ Partial Public Class fclsFormMain
                         Me.lblInput08.BackColor = Color.White
                         Me.lblInput08.ForeColor = Color.Black
                     End If
-                    FirstTimeF1 = CByte(ByteMSB)
+                    FirstTimeF1 = ByteMSB
                 End If
 
                 ByteLSB = CByte(Asc(Mid(RxdMessages(5), 5 + gbytEcho, 1)))
-                If CInt(ByteLSB) <> FirstTimeF2 Then
+                If ByteLSB <> FirstTimeF2 Then
                     Dim strBinO As String
                     strBinO = BitSet(ByteLSB)
                     If strBinO.Substring(1, 1) = "1" Then
@@ -312,7 +312,7 @@ Partial Public Class fclsFormMain
                         Me.lblOutput00.BackColor = Color.White
                         Me.lblOutput00.ForeColor = Color.Black
                     End If
-                    FirstTimeF2 = CByte(ByteLSB)
+                    FirstTimeF2 = ByteLSB
                 End If
 
                 'FAULTS BEING RETRIEVED HERE
@@ -328,16 +328,16 @@ Partial Public Class fclsFormMain
                     ByteMSB = CByte(Asc(Mid(RxdMessages(Index), 4 + gbytEcho, 1)))
                     RegisterValue = ByteMSB * 256 + ByteLSB
                     If RegisterValue >= 32768 Then
-                        RegisterValue = CInt(RegisterValue - 32768)
+                        RegisterValue = RegisterValue - 32768
                         strFault(WordValue) = "Following error"
-                        WordValue = CInt(WordValue + 1)
+                        WordValue = WordValue + 1
                         FaultStatus(Index) = 1
                     End If
 
                     If RegisterValue >= 16384 Then
-                        RegisterValue = CInt(RegisterValue - 16384)
+                        RegisterValue = RegisterValue - 16384
                         strFault(WordValue) = "Overload"
-                        WordValue = CInt(WordValue + 1)
+                        WordValue = WordValue + 1
                         FaultStatus(Index) = 2
                     End If
                     Select Case RegisterValue
@@ -375,10 +375,10 @@ Partial Public Class fclsFormMain
 
                 FirstTime = CByte(FirstTime + 1)
                 If FirstTime = 2 Then
-                    If Me.lblStatusDiag.Text = strStatusDiagStopped Then
+                    If Me.lblStatusDiag.Text = strStatusDiagMonitoring Then
                         Me.lblStatusDiag.Text = ""
                     Else
-                        Me.lblStatusDiag.Text = strStatusDiagStopped
+                        Me.lblStatusDiag.Text = strStatusDiagMonitoring
                     End If
                     FirstTime = 0
                 End If
@@ -528,7 +528,7 @@ Partial Public Class fclsFormMain
                 .DiscardOutBuffer()
             End With
             Do
-                srlPort.ReceivedBytesThreshold = CShort(8 + gbytEcho)
+                srlPort.ReceivedBytesThreshold = 8 + gbytEcho
                 srlPort.Write(Command_TX_KW + Command_RxdCheck)
                 TimeAlready = DateAndTime.Timer + 0.5
                 Do
@@ -641,7 +641,7 @@ Partial Public Class fclsFormMain
         If Not Me.srlPort.IsOpen Then Exit Sub
         'Populate a global string with the overall contents of the receive buffer
         gstrRxd = ""
-        gstrRxd = CStr(Me.srlPort.ReadExisting)
+        gstrRxd = Me.srlPort.ReadExisting
         ' Too short to hold the echo and a CRC: left to the wait's timeout.
         If gstrRxd.Length < 2 + gbytEcho Then Exit Sub
         ByteCount = gstrRxd.Length - 2

@@ -15,7 +15,6 @@ Partial Public Class fclsFormMain
     '-- PrintPage event for the docPrinter control.
     Private Sub docPrinter_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles docPrinter.PrintPage
 
-        Dim ASCIIData As String
         ' Static locals keep their values between PrintPage calls, which is how one handler steps
         ' through several pages. They also survive from one print job to the next, so
         ' blnFirstPrint must be True before each job starts.
@@ -26,8 +25,6 @@ Partial Public Class fclsFormMain
         Dim p_strPrintLine0 As String           'one line of printed data
         Dim p_fntPrintFont As Font              'Font to use for printing
         Dim p_strPrintData As String            'all the data to print
-        Static intPageCount As Integer          'number of pages
-        Dim intProgItem As Integer              'current program item to print
         Static intLinesPerPage As Integer = 1   'Lines printed per page
         Dim strProgLine As String               'Current program line to print
         Static intStartCR As Integer = 0        'Start line

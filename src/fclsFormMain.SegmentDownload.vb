@@ -21,7 +21,6 @@ Partial Public Class fclsFormMain
 		Dim strTempHex As String
 		Dim sngScaleFactor As Single
 		'velocity units in counts/second
-		Dim intSegSpeedCounts As Integer
 		'acceleration units in counts/second^2
 		Dim intSegAccel As Integer
 		Dim lngWaitCounts As Long

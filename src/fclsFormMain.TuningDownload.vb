@@ -12,15 +12,8 @@ Partial Public Class fclsFormMain
         'This routine takes the setup data from gstrData and creates a string for each of the 999 segments
         '48 bytes of step data, 4 bytes of address. These strings are stored in gstrSegment
         Dim intLoop As Integer          'control variable in for loop
-        Dim sngLinkCalibrator As Single 'Link calibrator value times 4 is used
         Dim strSegmentWord As String    'holds segment in string form
-        Dim strAddress As String        'Holds segment step from lstProgram
-        Dim strLine As String           'Holds a line in the file
-        Dim strDummy As String
-        sngLinkCalibrator = Val(txtCalibrator.Text) * 4 'Multiply by 4
         strSegmentWord = ""
-        strAddress = ""
-        strDummy = ""
         'Loop through all 999 segments
         For intLoop = 0 To 998
             'Create one of 999 segments
@@ -51,7 +44,6 @@ Partial Public Class fclsFormMain
 	''' example, 5 with carry set gives 2 + 128 = 130, with carry set.
 	''' </summary>
 	Public Function ShiftRight(ByVal bytHexByte As Byte, ByRef blnCarry As Boolean) As Integer
-		Dim intreturn As Integer
         Dim bytValue As Byte
 		bytValue = Int(bytHexByte / 2)
 		If blnCarry Then bytValue = bytValue + 128
@@ -64,9 +56,7 @@ Partial Public Class fclsFormMain
 			blnCarry = False
 		End If
 		
-		intreturn = bytValue
-		
-		ShiftRight = intreturn
+		ShiftRight = bytValue
 	End Function
 	
     ''' <summary>
@@ -78,28 +68,18 @@ Partial Public Class fclsFormMain
         'This routine builds the tuning data string from the setup controls
         'and returns it in strDataSet
         Dim bytInput(0 To 3) As Byte
-        Dim bytSgo(0 To 3) As Byte
-        Dim bytAccel As Byte
-        Dim bytFunc As Byte
-        Dim bytProgPos As Byte
         Dim intAccel As Integer
-        Dim intFunctions As Integer
         Dim intPulses As Integer
         Dim intLoop As Integer
         Dim sngAnswer As Single   'stores a long number while it's converted to hex
         Dim lngAnswer As Long   'stores a long number while it's converted to hex
-        Dim lngPulses As Long
-        Dim lngTemp As Long
-        Dim lngOver As Long
         Dim intFCurrent As Integer 'FCurrent after making sure no hextrans error
         Dim intPGain As Integer  'Value of proportional gain
         Dim intIGain As Integer  'value of integral gain
         Dim intDGain As Integer  'Value of differential gain
-        Dim sngSetControl As Single 'Settling time control word
         Dim sngRatio As Single   'ratio in travel per revolution
         Dim sngLinkCalibrator As Single 'Link calibrator value times 4 is used
         Dim sngTolerance As Single
-        Dim strSegmentWord As String    'holds segment in string form
         Dim strVelRamp As String
         Dim strSpeed As String
         Dim strTemp As String
@@ -107,15 +87,6 @@ Partial Public Class fclsFormMain
         Dim intTemp As Integer
         Dim dblRev As Double
         Dim intPhaseTemp As Integer
-        Dim intPhaseCCW As Integer
-        Dim intPhaseCW As Integer
-        Dim strDummy As String    'Dummy variable
-        Dim strMult1 As String
-        Dim strMult2 As String
-        Dim bytMult(0 To 7) As Byte  'byte for holding multiplication
-        Dim bytMultTemp As Byte  'Holds current value of bytmult()
-        Dim strTemp1 As String
-        Dim lngProduct As Long
         Dim bytValue() As Byte
         Dim strThisRev As String
 
@@ -484,7 +455,6 @@ Partial Public Class fclsFormMain
         For intLoop = 0 To 15
             strThisRev = strThisRev & Chr(bytValue(intLoop))
         Next
-        intLoop = strThisRev.Length
         'Return the string used to download the tuning variables
         strDataSet = strThisRev
     End Sub

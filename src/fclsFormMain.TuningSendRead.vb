@@ -48,7 +48,7 @@ Partial Public Class fclsFormMain
             cmbMotor.Items.Clear()
             For intCount = 0 To MotorParametersBook.Items.Count - 1
                 MotorPara = MotorParametersBook.Items.Item(intCount)
-                cmbMotor.Items.Add(MotorPara.MotorNumber.ToString())
+                cmbMotor.Items.Add(MotorPara.MotorNumber)
                 strMotorPoles(intCount) = MotorPara.Poles
                 strMotorCommutation(intCount) = MotorPara.commutation
             Next
@@ -61,7 +61,6 @@ Partial Public Class fclsFormMain
         Dim intMnuCount As Integer
         Dim intCount As Integer
         Dim blnOk As Boolean
-        Dim strLastPort As String = ""
         Dim strPorts() As String = IO.Ports.SerialPort.GetPortNames()
         Dim strGetCheckedPort As String = "mnu" + srlPort.PortName
         Dim MenuItem As New ToolStripMenuItem
@@ -79,8 +78,8 @@ Partial Public Class fclsFormMain
             mnuPort.DropDownItems.Clear()
             For intCount = 0 To strPorts.Length - 1
                 MenuItem = New ToolStripMenuItem
-                MenuItem.Name = "mnu" + strPorts(intCount).ToString()
-                MenuItem.Text = strPorts(intCount).ToString()
+                MenuItem.Name = "mnu" + strPorts(intCount)
+                MenuItem.Text = strPorts(intCount)
                 blnOk = True
                 ' A port name that is already listed is skipped.
                 For intMnuCount = 0 To mnuPort.DropDownItems.Count - 1
@@ -111,7 +110,6 @@ Partial Public Class fclsFormMain
         Dim strBaud As String = ""
         Dim strLineType As String = ""
         Dim strOption1 As String = ""
-        Dim instring(3) As String
         Dim intCount As Integer
         Dim IniMenuItem As ToolStripMenuItem
         Try
@@ -267,9 +265,8 @@ Partial Public Class fclsFormMain
                 Do
                     ' The reply is expected to be 8 bytes plus gbytEcho. gbytEcho is 0 unless
                     ' RS232 is checked.
-                    srlPort.ReceivedBytesThreshold = CShort(8 + gbytEcho)
-                    Dim SendString As String = strSendString(0) & strCRC
-                    srlPort.Write(SendString)
+                    srlPort.ReceivedBytesThreshold = 8 + gbytEcho
+                    srlPort.Write(strSendString(0) & strCRC)
                     ' This waits up to one second and pumps events so gblnWaiting can be cleared
                     ' meanwhile. The outer loop resends with no retry limit. It ends only when
                     ' gblnOkCRC is True, when the port is closed, or when an exception is raised.
@@ -385,11 +382,11 @@ Partial Public Class fclsFormMain
                         Case 1
                             ' 3 header bytes + 104 data bytes + 2 CRC bytes = 109 = 105 + 4, plus
                             ' the echo.
-                            srlPort.ReceivedBytesThreshold = CShort(105 + 4 + gbytEcho)
+                            srlPort.ReceivedBytesThreshold = 105 + 4 + gbytEcho
                         Case 2
                             ' 3 header bytes + 20 data bytes + 2 CRC bytes = 25 = 21 + 4, plus the
                             ' echo.
-                            srlPort.ReceivedBytesThreshold = CShort(21 + 4 + gbytEcho)
+                            srlPort.ReceivedBytesThreshold = 21 + 4 + gbytEcho
                     End Select
 
                     srlPort.Write(strSendString & strCRC)
@@ -478,9 +475,7 @@ Partial Public Class fclsFormMain
 
         'Get Existing Values from EPROM!
         Dim intMult As Integer
-        Dim bytMSB_V As Byte
         Dim bytLSB_V As Byte
-        Dim bytMSB_F As Byte
         Dim bytLSB_F As Byte
         Dim lngMSB_V As Long
         Dim lngMSB_F As Long
@@ -535,10 +530,8 @@ Partial Public Class fclsFormMain
         Dim bytLSB_V As Byte
         Dim bytMSB_F As Byte
         Dim bytLSB_F As Byte
-        Dim lngMSB_V As Long
         Dim lngLSB_F As Long
         Dim sngVel_X As Single
-        Dim sngFrac_X As Single
         Dim sngSpeed As Single
         Dim sngAccel As Single
         Dim sngCalibValue As Single
@@ -637,7 +630,6 @@ Partial Public Class fclsFormMain
 
         'Get Existing Values from EPROM!
         Dim intMult As Integer
-        Dim bytMSB_F As Byte
         Dim bytLSB_F As Byte
         Dim lngMSB_V As Long
         Dim lngMSB_F As Long
@@ -687,10 +679,7 @@ Partial Public Class fclsFormMain
         Dim bytLSB_V As Byte
         Dim bytMSB_F As Byte
         Dim bytLSB_F As Byte
-        Dim lngMSB_V As Long
         Dim lngLSB_F As Long
-        Dim sngVel_X As Single
-        Dim sngFrac_X As Single
         Dim sngTemp As Single
         Dim sngCalibValue As Single
         Dim strTempHexDataVel As String
@@ -772,7 +761,7 @@ Partial Public Class fclsFormMain
             inputdata = CByte(Asc(strHexData.Substring(intcounter, 1)))
 
             ' * - Exclusive Or First Input Byte and First Work value * '
-            work(2) = CByte(inputdata Xor work(2))
+            work(2) = inputdata Xor work(2)
 
             ' * - Do investigation of every work bit - 8 times * '
             For i = 1 To 8
@@ -787,7 +776,7 @@ Partial Public Class fclsFormMain
                 ' * - Yes, Xor Work and Generator Value * '
                 If ftime = True Then
                     For j = 1 To 2
-                        work(j) = CByte(generator(j) Xor work(j))
+                        work(j) = generator(j) Xor work(j)
                     Next
                 End If
 

@@ -16,18 +16,12 @@ Public Class frmGraph
         Dim gpos As Integer
         Dim inputvalues() As String
         Dim strIDNumber As String
-        Dim sngencodercounts As Single = 0
         Dim xaxisincrement As Integer
-        Dim crashstop As Boolean
 
         Dim gpoint() As Point                           'creates point location
-        Dim prevSec As Double                           'prev
         Dim NextSec As Double                           'next
         Dim nextscan As Double
 
-        Dim nextpointrate As Double
-        Dim nextpointposinc As Double
-        Dim nextpointpos As Double
         Dim lngOverflow As Integer
 
         Dim intRateScaling As Integer                   'sngrateguage  'raterange
@@ -44,7 +38,6 @@ Public Class frmGraph
         Dim sngCalScale As Double
         Dim GraphSpeed As Double
 
-        Dim fltcycletime As Double
         ' CDbl throws if the calibrator text is not numeric, and this happens before the port is
         ' touched.
         sngCalScale = CDbl(fclsFormMain.txtCalibrator.Text)
@@ -249,7 +242,7 @@ Public Class frmGraph
             gracefacterate = gracefacterate / GraphSpeed
             nextscan = PreviousSec
             sngRateSample = gracefacterate
-            sngACIsample = CSng(fltencodercounts)
+            sngACIsample = fltencodercounts
             ' Full-scale rpm maps to 100 px. For example, 2000 rpm on the 2000 scale gives 2000 /
             ' 200 * 10 = 100.
             output1 = CSng(sngRateSample / intRateScaling)
