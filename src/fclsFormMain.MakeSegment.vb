@@ -15,7 +15,7 @@ Partial Public Class fclsFormMain
     Dim bytCLength As Byte
     Dim intValue1 As Integer
     Dim lngValue1 As Long
-    Dim S As String
+    Dim strMoveLength As String
     Dim strCfTypeCode As String     'First 2 bytes of Moxa 20 ports serial data RS-232 card
     Dim strHexTimeDelay As String
     Dim strWordValue As String
@@ -64,15 +64,15 @@ Partial Public Class fclsFormMain
 
       Select Case strCfTypeCode
         Case Is = Chr(1), Chr(2), Chr(3), Chr(14), Chr(31)
-          S = txtMoveLength.Text
-          If S = "" Then
+          strMoveLength = txtMoveLength.Text
+          If strMoveLength = "" Then
             MessageBox.Show("Move distance required.", strTitle, MessageBoxButtons.OK, _
             MessageBoxIcon.Asterisk)
             Exit Sub
           Else
             ' After the trim, Substring(1) is the command code, so the zero check applies only to
             ' incremental moves. Val also returns 0 for non-numeric text.
-            If Val(S) = 0 And (gstrCodeline.Substring(1) = Chr(2)) Then
+            If Val(strMoveLength) = 0 And (gstrCodeline.Substring(1) = Chr(2)) Then
               MessageBox.Show("Incremental move cannot be zero.", "Entry Error", _
               MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
               Exit Sub
@@ -110,21 +110,21 @@ Partial Public Class fclsFormMain
           'check for the move command & make the move segment string
           Select Case strCfTypeCode
             Case Is = Chr(3)         'move to an absolute position
-              gstrCodeline = "ABS:" & strValue2 & S & ":" & strValue1 & ":" & lblAccel.Text & _
+              gstrCodeline = "ABS:" & strValue2 & strMoveLength & ":" & strValue1 & ":" & lblAccel.Text & _
               ":" & Chr(bytCfType) & Chr(bytCAddr) & gstrCodeline       '25 bytes
             Case Is = Chr(2)         'move an incremental distance
-              gstrCodeline = "INC:" & strValue2 & S & ":" & strValue1 & ":" & lblAccel.Text & _
+              gstrCodeline = "INC:" & strValue2 & strMoveLength & ":" & strValue1 & ":" & lblAccel.Text & _
               ":" & Chr(bytCfType) & Chr(bytCAddr) & gstrCodeline       '25 bytes
             Case Is = Chr(1)         'move "Home"
-              gstrCodeline = "HOM:" & strValue2 & S & ":" & strValue1 & ":" & lblAccel.Text & _
+              gstrCodeline = "HOM:" & strValue2 & strMoveLength & ":" & strValue1 & ":" & lblAccel.Text & _
               ":" & Chr(bytCfType) & Chr(bytCAddr) & gstrCodeline       '25 bytes
             Case Is = Chr(14)        'RSP - move registration capture position
               ' Capture and release moves have no speed or flags, so the two bytes are always
               ' &HFF.
-              gstrCodeline = "RSP: " & S & ":" & Space(11) & _
+              gstrCodeline = "RSP: " & strMoveLength & ":" & Space(11) & _
               ":" & Chr(255) & Chr(255) & gstrCodeline  '25 bytes
             Case Is = Chr(31)        'RRP - move registration release position
-              gstrCodeline = "RRP: " & S & ":" & Space(11) & _
+              gstrCodeline = "RRP: " & strMoveLength & ":" & Space(11) & _
               ":" & Chr(255) & Chr(255) & gstrCodeline  '25 bytes
           End Select
 

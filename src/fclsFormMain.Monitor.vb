@@ -34,7 +34,7 @@ Partial Public Class fclsFormMain
         Dim CalibValue As Single
         Dim MotorPosition As Single
 
-        Dim CR As String
+        Dim strMotorAddress As String
         Dim Messages_KW(8) As String
         Dim RxdMessages(8) As String
 
@@ -106,13 +106,13 @@ Partial Public Class fclsFormMain
                 .DiscardOutBuffer()
             End With
 
-            CR = Chr(CInt(Val("&H" & Me.txtIDNumber.Text)))
+            strMotorAddress = Chr(CInt(Val("&H" & Me.txtIDNumber.Text)))
 
             Do Until gblnStopped = True
                 Index = 0
                 Do
                     'Transmit the command embedded in the above Message
-                    Command_Tx_KW = CR & Chr(3) & Messages_KW(Index)
+                    Command_Tx_KW = strMotorAddress & Chr(3) & Messages_KW(Index)
                     CRC16(Command_Tx_KW, Command_RxdCheck)
                     gblnOkCRC = False
                     gblnWaiting = True
@@ -442,7 +442,7 @@ Partial Public Class fclsFormMain
         Dim Index As Integer
         Dim Command_RxdCheck As String = ""
         Dim Command_Tx_KW As String
-        Dim CR As String = Chr(153)
+        Dim strMotorAddress As String = Chr(153)
         Dim Messages_KW(2) As String
 
         Try
@@ -465,7 +465,7 @@ Partial Public Class fclsFormMain
                     .DiscardInBuffer()
                     .DiscardOutBuffer()
                 End With
-                Command_Tx_KW = CR & Chr(3) & Messages_KW(Index) & Chr(0) & Chr(1)
+                Command_Tx_KW = strMotorAddress & Chr(3) & Messages_KW(Index) & Chr(0) & Chr(1)
                 CRC16(Command_Tx_KW, Command_RxdCheck)
                 Do
                     srlPort.ReceivedBytesThreshold = 7 + gbytEcho
@@ -484,7 +484,7 @@ Partial Public Class fclsFormMain
                     Case 1
                         Me.txtIDNumber.Text = Hex(Asc(Mid(gstrRxd, 5 + gbytEcho, 1)))
                         Me.StatusBarPanel4.Text = Me.txtIDNumber.Text
-                        CR = Chr(CInt(Val("&H" & Me.txtIDNumber.Text)))
+                        strMotorAddress = Chr(CInt(Val("&H" & Me.txtIDNumber.Text)))
                     Case 2
                         ByteLSB = CByte(Asc(Mid(gstrRxd, 5 + gbytEcho, 1)))
                         ByteMSB = CByte(Asc(Mid(gstrRxd, 4 + gbytEcho, 1)))

@@ -506,14 +506,12 @@ Partial Public Class fclsFormMain
 
         Try
             Dim mi As ToolStripMenuItem
-            Dim imi As ToolStripMenuItem
             Dim SelectedItem As Integer
             Dim intItem As Integer
 
             Dim strCOMPort As String
 
             mi = New ToolStripMenuItem
-            imi = New ToolStripMenuItem
             SelectedItem = 0
 
             strCOMPort = StatusBarPanel2.Text
