@@ -20,10 +20,10 @@ Public Items As New ArrayList
 Public Sub New()
 End Sub
 
-Public Function AddAddress() As MotorParameters
-    Dim newAddress As New MotorParameters
-    Items.Add(newAddress)
-    Return newAddress
+Public Function AddMotor() As MotorParameters
+    Dim newMotor As New MotorParameters
+    Items.Add(newMotor)
+    Return newMotor
 End Function
 
 Public Property PrirerelMotorParameters() As MotorParameters()

@@ -13,21 +13,21 @@ Partial Public Class fclsFormMain
     End Sub
 
     ''' <summary>
-    ''' CurrentAddressIndex is 1-based. A value of 0, or one beyond the item count, throws.
+    ''' CurrentMotorIndex is 1-based. A value of 0, or one beyond the item count, throws.
     ''' </summary>
-    Public ReadOnly Property CurrentAddress() As MotorParameters
+    Public ReadOnly Property CurrentMotor() As MotorParameters
         Get
-            Return MotorParametersBook.Items(CurrentAddressIndex - 1)
+            Return MotorParametersBook.Items(CurrentMotorIndex - 1)
         End Get
     End Property
 
-    Public Property CurrentAddressIndex() As Integer
+    Public Property CurrentMotorIndex() As Integer
         Get
-            Return _currentAddressIndex
+            Return _currentMotorIndex
         End Get
 
         Set(ByVal Value As Integer)
-            _currentAddressIndex = Value
+            _currentMotorIndex = Value
         End Set
     End Property
 

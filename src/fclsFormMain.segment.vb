@@ -150,7 +150,7 @@ Partial Public Class fclsFormMain
         End With
         ' Each segment takes 8 address steps from &H80 onward, so record 2 is at &H90. Record 998
         ' is at &H80 + 998*8 = &H1FB0, which still fits in the two address bytes.
-        Dim intTeach As Integer = &H80S
+        Dim intTeach As Integer = &H80
         Dim intRecord As Integer
         For intRecord = 0 To 998
             lblStatusSegment.Text = "<<Uploading segments. . .-> " & intRecord.ToString("000")
@@ -166,7 +166,7 @@ Partial Public Class fclsFormMain
             strResult = Chr(bytSegHi) & Chr(bytSegLo)
             ' The frame is ID, function &H03, address high and low, then a count of &H0008. The 16
             ' characters taken from the reply hold those 8 units.
-            strTxD = strSegmentIDNumber & Chr(&H3S) & strResult & Chr(&H0S) & Chr(&H8S)
+            strTxD = strSegmentIDNumber & Chr(&H3) & strResult & Chr(&H0) & Chr(&H8)
             CRC16(strTxD, strCRC)
             gblnOkCRC = False
             Do
@@ -176,7 +176,7 @@ Partial Public Class fclsFormMain
                 srlPort.Write(strTxD & strCRC)
                 ' allow transmission to finish
                 Do
-                Loop Until srlPort.BytesToWrite = 0S
+                Loop Until srlPort.BytesToWrite = 0
                 dblWait = Microsoft.VisualBasic.Timer() + 0.1
                 ' allow time for mico to respond
                 Do
@@ -204,7 +204,7 @@ Partial Public Class fclsFormMain
             ' whose second byte is &HFF. VerifyMemory takes the program version from that last
             ' record.
             If blnEndOfProgram = True Then Exit For
-            If Mid(strSegment(intRecord), 2, 1) = Chr(&HFFS) Then
+            If Mid(strSegment(intRecord), 2, 1) = Chr(&HFF) Then
                 blnEndOfProgram = True
             End If
             intTeach += 8
@@ -219,23 +219,23 @@ Partial Public Class fclsFormMain
         Dim strResponse As String = ""
 
         Try
-            gbytEcho = &H0S
+            gbytEcho = &H0
             ' In RS232 mode the request frame comes back as an echo before the reply. A read frame
             ' is 6 bytes plus 2 CRC bytes, which gives 8.
-            If mnuRS232.Checked = True Then gbytEcho = &H8S
+            If mnuRS232.Checked = True Then gbytEcho = &H8
             ' The prompt appears only if some slot is not empty. A list of only empty slots is
             ' overwritten without asking.
             For intIndex = 0 To 998
                 ' Each list item is a 4-character line number followed by a 33-character codeline,
                 ' so index 36 is the codeline's last character. &HEE there marks an empty slot.
-                If lstProgram.Items(intIndex).ToString.Substring(36) <> Chr(&HEES) Then
+                If lstProgram.Items(intIndex).ToString.Substring(36) <> Chr(&HEE) Then
                     If MessageBox.Show("Current segment listing will be overwritten. . . Continue?", "Upload segment listing", _
                                     MessageBoxButtons.YesNo, MessageBoxIcon.Information) = DialogResult.No Then Exit Sub
                     lstProgram.Items.Clear()
                     frmVerify.lstVerify.Items.Clear()
                     lstSegmentDiag.Items.Clear()
                     ListLineNos()
-                    gstrCodeline = "No-Op:" & Space(25) & ":" & Chr(&H80S)
+                    gstrCodeline = "No-Op:" & Space(25) & ":" & Chr(&H80)
                     gpbNoOp.Visible = True
                     lstProgram.SelectedIndex = 0
                     lstSegmentDiag.SelectedIndex = 0
@@ -274,7 +274,7 @@ Partial Public Class fclsFormMain
         Dim blnErrorStatus As Boolean
         Dim intTemp As Integer
         Dim intIndex As Integer
-        Dim sng, sngFWver As Single
+        Dim sngVersion, sngFWver As Single
         strSeg = ""
         strRx = ""
         blnErrorStatus = False
@@ -320,26 +320,26 @@ Partial Public Class fclsFormMain
             strRx = "0.0"
             ' A second byte of &HEF marks the version record. Bytes 3 and 4 are whole and
             ' hundredths, so bytes 3 and 20 give 3 + 0.20 = "3.2".
-            If Mid(gstrSegment(gstrSegment.Length - 1), 2, 1) = Chr(&HEFS) Then
+            If Mid(gstrSegment(gstrSegment.Length - 1), 2, 1) = Chr(&HEF) Then
                 strResponse = gstrSegment(gstrSegment.Length - 1).Substring(2, 2)
                 bytHi = Asc(strResponse.Substring(0, 1))
                 bytLo = Asc(strResponse.Substring(1, 1))
-                sng = bytLo / 100
-                sng = sng + bytHi
-                strRx = sng.ToString("0.0")
+                sngVersion = bytLo / 100
+                sngVersion = sngVersion + bytHi
+                strRx = sngVersion.ToString("0.0")
             End If
             ' The version line must be inserted only after the colouring loop above. Inserting at
             ' 0 earlier would shift every item index by one against intIndex.
             frmVerify.lstSegmentProgram.Items.Insert(0, "Program Version: " & strRx)
             '
             sngFWver = 0.0
-            If Mid(strData(strData.Length - 1), 2, 1) = Chr(&HEFS) Then
+            If Mid(strData(strData.Length - 1), 2, 1) = Chr(&HEF) Then
                 strResponse = strData(strData.Length - 1).Substring(2, 2)
                 bytHi = Asc(strResponse.Substring(0, 1))
                 bytLo = Asc(strResponse.Substring(1, 1))
-                sng = bytLo / 100
-                sng = sng + bytHi
-                sngFWver = sng
+                sngVersion = bytLo / 100
+                sngVersion = sngVersion + bytHi
+                sngFWver = sngVersion
             End If
             frmVerify.lstVerify.Items.Insert(0, "Program Version: " & sngFWver.ToString("0.0"))
             ' Both versions are compared at one decimal place, so hundredths 21 and 24 with the
@@ -383,12 +383,12 @@ Partial Public Class fclsFormMain
         strText = ">>Downloading segments. . .> "
 
         Try
-            gbytEcho = &H0S
+            gbytEcho = &H0
             ' The loop stops at 999 on purpose, so intRecord equals 999 only when items 0 to 998
             ' hold no &HFF end marker.
             For intRecord = 0 To 999
                 If intRecord = 999 Then Exit For
-                If lstProgram.Items(intRecord).ToString.Substring(36) = Chr(&HFFS) Then
+                If lstProgram.Items(intRecord).ToString.Substring(36) = Chr(&HFF) Then
                     Exit For
                 End If
             Next
@@ -412,7 +412,7 @@ Partial Public Class fclsFormMain
                 .DiscardOutBuffer()
             End With
 
-            Dim intTeach As Integer = &H80S
+            Dim intTeach As Integer = &H80
             ' intRecNo comes from SegmentDownload and is the last index sent, so gstrSegment must
             ' have entries 0 to intRecNo.
             For intRecord = 0 To intRecNo
@@ -425,8 +425,8 @@ Partial Public Class fclsFormMain
                 strResult = Chr(bytTxD(2)) & Chr(bytTxD(1))
                 ' The frame is ID, function &H10, address high and low, count &H0008 and byte
                 ' count &H10, followed by the 16-character segment.
-                strTxD = strSegmentIDNumber & Chr(&H10S) & _
-                    strResult & Chr(&H0S) & Chr(&H8S) & Chr(&H10S) & gstrSegment(intRecord)
+                strTxD = strSegmentIDNumber & Chr(&H10) & _
+                    strResult & Chr(&H0) & Chr(&H8) & Chr(&H10) & gstrSegment(intRecord)
                 ' The echo length here is the whole frame plus 2 CRC bytes. A 16-character segment
                 ' gives 1+1+2+1+1+1+16 = 23, so the echo is 25.
                 If mnuRS232.Checked = True Then gbytEcho = CByte(strTxD.Length + 2)
@@ -501,7 +501,7 @@ Partial Public Class fclsFormMain
         ' Find the first empty slot at or after the insertion point. Reaching 999 means there is
         ' none.
         For intEndOfProgram = intIndex To 998
-            If lstProgram.Items(intEndOfProgram).ToString.Substring(36) = Chr(&HEES) Then
+            If lstProgram.Items(intEndOfProgram).ToString.Substring(36) = Chr(&HEE) Then
                 Exit For
             End If
         Next
@@ -513,10 +513,10 @@ Partial Public Class fclsFormMain
 
         ' The selected item's text is carried down. An empty selected slot carries a 33-character
         ' empty filler instead.
-        If lstProgram.Items(intIndex).ToString.Substring(36) <> Chr(&HEES) Then
+        If lstProgram.Items(intIndex).ToString.Substring(36) <> Chr(&HEE) Then
             strPreserved = lstProgram.Items(intIndex).ToString.Substring(4, 33)
         Else
-            strPreserved = Space(31) & ":" & Chr(&HEES)
+            strPreserved = Space(31) & ":" & Chr(&HEE)
         End If
         ' Substring(0, 4) keeps the line-number prefix, and only the 33-character codeline is
         ' replaced.
@@ -526,7 +526,7 @@ Partial Public Class fclsFormMain
         ' to 8.
         Do
             intIndex += 1
-            If lstProgram.Items(intIndex).ToString.Substring(36) = Chr(&HEES) Then
+            If lstProgram.Items(intIndex).ToString.Substring(36) = Chr(&HEE) Then
                 lstProgram.Items(intIndex) = lstProgram.Items(intIndex).ToString.Substring(0, 4) & strPreserved
                 Exit Do
             End If
@@ -564,7 +564,7 @@ Partial Public Class fclsFormMain
         End If
         ' The first empty slot from the highlighted segment on takes the new line.
         For intIndex = Math.Max(lstProgram.SelectedIndex, 0) To 998
-            If lstProgram.Items(intIndex).ToString.Substring(36) = Chr(&HEES) Then
+            If lstProgram.Items(intIndex).ToString.Substring(36) = Chr(&HEE) Then
                 lstProgram.Items(intIndex) = lstProgram.Items(intIndex).ToString.Substring(0, 4) & gstrCodeline
                 gblnSaved = False
                 Exit Sub
@@ -583,11 +583,11 @@ Partial Public Class fclsFormMain
         ' The lines after it move up one, up to the next empty slot, and the freed slot is emptied.
         intIndex = lstProgram.SelectedIndex
         Do While intIndex < 998
-            If lstProgram.Items(intIndex + 1).ToString.Substring(36) = Chr(&HEES) Then Exit Do
+            If lstProgram.Items(intIndex + 1).ToString.Substring(36) = Chr(&HEE) Then Exit Do
             lstProgram.Items(intIndex) = lstProgram.Items(intIndex).ToString.Substring(0, 4) & lstProgram.Items(intIndex + 1).ToString.Substring(4, 33)
             intIndex += 1
         Loop
-        lstProgram.Items(intIndex) = lstProgram.Items(intIndex).ToString.Substring(0, 4) & Space(31) & ":" & Chr(&HEES)
+        lstProgram.Items(intIndex) = lstProgram.Items(intIndex).ToString.Substring(0, 4) & Space(31) & ":" & Chr(&HEE)
         gblnSaved = False
     End Sub
     Private Sub btnDeleteAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteAll.Click
@@ -595,7 +595,7 @@ Partial Public Class fclsFormMain
         If MessageBox.Show("Current segment listing will be deleted. . . Continue?", "Delete all segments", _
                         MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = DialogResult.No Then Exit Sub
         For intIndex = 0 To 998
-            lstProgram.Items(intIndex) = lstProgram.Items(intIndex).ToString.Substring(0, 4) & Space(31) & ":" & Chr(&HEES)
+            lstProgram.Items(intIndex) = lstProgram.Items(intIndex).ToString.Substring(0, 4) & Space(31) & ":" & Chr(&HEE)
         Next
         lstProgram.SelectedIndex = 0
         lblSelSegment.Text = "001"

@@ -164,7 +164,7 @@ Partial Public Class fclsFormMain
 
     'Motor list
     Public MotorParametersBook As MotorParametersBook
-    Private _currentAddressIndex As Integer
+    Private _currentMotorIndex As Integer
 
     ''' <summary>
     ''' This folder is under the current user's roaming application data, so each Windows user gets

@@ -223,7 +223,7 @@ Public Class frmGraph
             '-----------------------Calculate rate(counts?)
             If bytlsbyte >= 128 Then lngposition = lngposition - 4294967296                 'rate
 
-            sngencodercountspertick = Val(fclsFormMain.txtCalibrator.Text.ToString) * 4
+            sngencodercountspertick = Val(fclsFormMain.txtCalibrator.Text) * 4
 
 
             ' Rate in rpm is delta counts / (txtCalibrator * 4) * 60 / seconds. For example, 2000

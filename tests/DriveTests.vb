@@ -136,7 +136,7 @@ Public Class DriveTests
     Public Sub OpenedMotorListFillsThePartNumbers()
         Dim strList As String = Path.Combine(Path.GetTempPath(), "motors.xml")
         Dim bokMotors As New EldaNia.MotorParametersBook
-        With bokMotors.AddAddress()
+        With bokMotors.AddMotor()
             .MotorNumber = "M-100"
             .Poles = "0C"
             .commutation = "7306"
