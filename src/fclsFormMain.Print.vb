@@ -511,7 +511,6 @@ Partial Public Class fclsFormMain
 
             Dim strCOMPort As String
 
-            mi = New ToolStripMenuItem
             SelectedItem = 0
 
             strCOMPort = StatusBarPanel2.Text
