@@ -63,7 +63,7 @@ Partial Public Class fclsFormMain
         Dim blnOk As Boolean
         Dim strPorts() As String = IO.Ports.SerialPort.GetPortNames()
         Dim strGetCheckedPort As String = "mnu" + srlPort.PortName
-        Dim MenuItem As New ToolStripMenuItem
+        Dim MenuItem As ToolStripMenuItem
         Try
             ' The name of the checked item is kept so the same port is checked again after the
             ' menu is rebuilt.
